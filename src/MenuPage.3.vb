@@ -530,7 +530,7 @@ Partial Public Class MenuPage
         Dim flag As Boolean = False
         Try
 
-            Dim iNetRequest As HttpWebRequest = DirectCast(WebRequest.Create("http://www.google.com"), HttpWebRequest)
+            Dim iNetRequest As HttpWebRequest = DirectCast(WebRequest.Create(My.Settings.InternetCheckUrl), HttpWebRequest)
 
             Dim iNetResponse As HttpWebResponse = DirectCast(iNetRequest.GetResponse(), HttpWebResponse)
 

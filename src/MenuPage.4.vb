@@ -40,10 +40,10 @@ Partial Public Class MenuPage
                 Dim newList As Object = New List(Of ListItem)
 
                 Dim clsid_Cert = New Guid("9171C115-7DD9-46BA-B1E5-0ED50AFFC1B8")
-                Dim ObjCert As CAPICOM.Certificate = CType(Activator.CreateInstance(System.Type.GetTypeFromCLSID(clsid_Cert)), CAPICOM.Certificate)
+                Dim ObjCert As New CAPICOM.Certificate
 
                 Dim clsid_Store = New Guid("91D221C4-0CD4-461C-A728-01D509321556")
-                Dim ObjStore As CAPICOM.Store = CType(Activator.CreateInstance(System.Type.GetTypeFromCLSID(clsid_Store)), CAPICOM.Store)
+                Dim ObjStore As New CAPICOM.Store
 
                 Dim CertList As Object = New List(Of ListItem)()
 
@@ -287,10 +287,10 @@ Partial Public Class MenuPage
                 Dim newList As Object = New List(Of ListItem)
 
                 Dim clsid_Cert = New Guid("9171C115-7DD9-46BA-B1E5-0ED50AFFC1B8")
-                Dim ObjCert As CAPICOM.Certificate = CType(Activator.CreateInstance(System.Type.GetTypeFromCLSID(clsid_Cert)), CAPICOM.Certificate)
+                Dim ObjCert As New CAPICOM.Certificate
 
                 Dim clsid_Store = New Guid("91D221C4-0CD4-461C-A728-01D509321556")
-                Dim ObjStore As CAPICOM.Store = CType(Activator.CreateInstance(System.Type.GetTypeFromCLSID(clsid_Store)), CAPICOM.Store)
+                Dim ObjStore As New CAPICOM.Store
 
                 Dim CertList As Object = New List(Of ListItem)()
 

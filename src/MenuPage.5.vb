@@ -403,7 +403,7 @@ Partial Public Class MenuPage
 
         ' The grid receives the reloaded rows together with the row and column error positions
         ' kept in Validate, so those positions must match this sheet's row order.
-        GridData.LoadDatagrid(dt, "CSTReturn_AnnxB", ReturnFormCST.Validate.RowErrAnnxA, ReturnFormCST.Validate.ColErrAnnxA)
+        GridData.LoadDatagrid(dt, "CSTReturn_AnnxB", ReturnFormCST.Validate.RowErrAnnxB, ReturnFormCST.Validate.ColErrAnnxB)
     End Sub
 
     Private Sub TabPage2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage2.Click

@@ -115,9 +115,10 @@ Partial Public Class MenuPage
                 ColUploadHeaderList.Add("CommodityCodeOfGoodsSold")
                 ColUploadHeaderList.Add("SNOFormC")
 
-                ' An empty sheet only changes the label. CheckValues still runs on zero rows.
+                ' An empty sheet only changes its own label and stops before CheckValues.
                 If dt.Rows.Count = 0 Then
-                    LinkLabel3.Text = "No Data"
+                    LinkLabel8.Text = "No Data"
+                    Exit Sub
                 End If
 
                 ' On failure the error file is written under FormCSTErrors, and LinkLabel8 opens
@@ -370,7 +371,7 @@ Partial Public Class MenuPage
                     Month = "10"
                 Case "NOVEMBER"
                     Month = "11"
-                Case "DEMEBER"
+                Case "DECEMBER"
                     Month = "12"
 
             End Select

@@ -1,0 +1,95 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: one thread for every window (Mono's Windows Forms keeps to one), fresh
+''' copies of the workbooks, handlers run as a click runs them, and message boxes answered.
+''' </summary>
+Friend Module Helpers
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ''' <summary>
+    ''' Runs Action on the windows' thread and rethrows what it throws.
+    ''' </summary>
+    Friend Sub OnUi(ByVal Action As Action)
+        SyncLock Work
+            If UiThread Is Nothing Then
+                UiThread = New Thread(Sub()
+                                          For Each Item As Action In Work.GetConsumingEnumerable()
+                                              Item()
+                                          Next
+                                      End Sub) With {.IsBackground = True}
+                UiThread.SetApartmentState(ApartmentState.STA)
+                UiThread.Start()
+            End If
+        End SyncLock
+        Dim Failure As Exception = Nothing
+        Using Done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Try
+                             Action()
+                         Catch ex As Exception
+                             Failure = ex
+                         Finally
+                             Done.Set()
+                         End Try
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    Friend ReadOnly RepoRoot As String = FindRoot()
+
+    Private Function FindRoot() As String
+        Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(Folder, "stubs", "FormCST.xls"))
+            Folder = Path.GetDirectoryName(Folder.TrimEnd("/"c))
+        Loop
+        Return Folder
+    End Function
+
+    ''' <summary>
+    ''' Copies a workbook ("good" is the sample in stubs/, "bad" and "empty" are under data/) into a
+    ''' folder of its own and returns the copy's path.
+    ''' </summary>
+    Friend Function Workbook(Optional ByVal Kind As String = "good") As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "formcst-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Dim Source As String = If(Kind = "good", Path.Combine(RepoRoot, "stubs", "FormCST.xls"), Path.Combine(RepoRoot, "tests", "ReturnFormCST.Tests", "data", Kind, "FormCST.xls"))
+        File.Copy(Source, Path.Combine(Folder, "FormCST.xls"))
+        Return Path.Combine(Folder, "FormCST.xls")
+    End Function
+
+    ''' <summary>
+    ''' Runs a handler of the window as a click on its control runs it.
+    ''' </summary>
+    Friend Sub Click(ByVal Form As Object, ByVal Handler As String)
+        Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Form, New Object() {Form, Nothing})
+    End Sub
+
+    ''' <summary>
+    ''' Runs Action and closes every message box it shows; returns their texts in order.
+    ''' </summary>
+    Friend Function Answering(ByVal Action As Action) As List(Of String)
+        Dim Texts As New List(Of String)
+        Using Closer As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler Closer.Tick, Sub()
+                                        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                            Dim Text As FieldInfo = Open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                            If Text IsNot Nothing Then
+                                                Texts.Add(CStr(Text.GetValue(Open)))
+                                                Open.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Action()
+        End Using
+        Return Texts
+    End Function
+End Module
