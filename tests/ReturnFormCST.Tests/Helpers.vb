@@ -92,4 +92,50 @@ Friend Module Helpers
         End Using
         Return Texts
     End Function
+
+    Private Server As Global.Portal.PortalServer
+    Private Store As String
+
+    ''' <summary>
+    ''' Starts the portal stand-in once, on its own port with an empty store, and points the
+    ''' program's settings at it. Returns the store folder.
+    ''' </summary>
+    Friend Function PortalStore() As String
+        If Server Is Nothing Then
+            Store = Path.Combine(Path.GetTempPath(), "portal-" & Guid.NewGuid().ToString("N"))
+            Server = New Global.Portal.PortalServer("http://127.0.0.1:8090/", Path.Combine(RepoRoot, "stubs", "portal", "portal-data.xml"), Store)
+            Server.Start()
+            Global.ReturnFormCST.My.MySettings.Default("ReturnFormCST_FileUpload_UploadXmlFile") = "http://127.0.0.1:8090/UploadXmlFile.asmx"
+            Global.ReturnFormCST.My.MySettings.Default("InternetCheckUrl") = "http://127.0.0.1:8090/"
+        End If
+        Return Store
+    End Function
+
+    ''' <summary>
+    ''' The sheets the portal stand-in keeps under a receipt.
+    ''' </summary>
+    Friend Function StoredSheets(ByVal Receipt As String) As String()
+        Return Directory.GetFiles(Path.Combine(PortalStore(), "receipts", Receipt, "sheets")).Select(Function(F) Path.GetFileNameWithoutExtension(F)).OrderBy(Function(F) F).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Checks every sheet of a fresh copy of the sample on Window and returns its XML folder.
+    ''' </summary>
+    Friend Function CheckedSample(ByVal Window As Global.ReturnFormCST.MenuPage) As String
+        Window.OpenFileDialog1.FileName = Workbook()
+        For Each Link As String In {"lnkMainform", "lnkVatNonVat", "lnkTaxDtlS", "lnkAnxA", "lnkAnxB", "lnkListOfISales"}
+            Click(Window, Link & "_LinkClicked")
+        Next
+        Return Path.Combine(Path.GetDirectoryName(Window.OpenFileDialog1.FileName), "XML")
+    End Function
+
+    ''' <summary>
+    ''' Shows the window as the role code leaves it, on the given tab.
+    ''' </summary>
+    Friend Sub ShowOn(ByVal Window As Global.ReturnFormCST.MenuPage, ByVal Role As String, ByVal Page As TabPage)
+        Window.SetUserType(Role)
+        Window.Show()
+        Window.TabControl1.SelectedTab = Page
+        Application.DoEvents()
+    End Sub
 End Module
