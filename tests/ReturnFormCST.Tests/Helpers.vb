@@ -11,6 +11,16 @@ Imports System.Threading
 Friend Module Helpers
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
+    ''' <summary>
+    ''' The tests keep their certificates in a store of their own (Mono's lies under the
+    ''' configuration folder), so the user's certificates neither meet them nor are touched.
+    ''' </summary>
+    Private ReadOnly OwnStore As Boolean = SetOwnStore()
+
+    Private Function SetOwnStore() As Boolean
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Path.GetTempPath(), "formcst-config-" & Guid.NewGuid().ToString("N")))
+        Return True
+    End Function
 
     ''' <summary>
     ''' Runs Action on the windows' thread and rethrows what it throws.

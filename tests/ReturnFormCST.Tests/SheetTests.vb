@@ -67,7 +67,6 @@ Public Class SheetTests
                                                       Dim Grid As DataGridView = Global.ReturnFormCST.My.MyProject.Forms.GridData.DataGridView1
                                                       Assert.Equal(Color.Red, Grid.Rows(Expected(i).Row).Cells(Expected(i).Column).Style.BackColor)
                                                       Assert.Equal(1, Grid.Rows.Cast(Of DataGridViewRow)().Sum(Function(Row) Row.Cells.Cast(Of DataGridViewCell)().Count(Function(Cell) Cell.Style.BackColor = Color.Red)))
-                                                      Global.ReturnFormCST.My.MyProject.Forms.GridData.Close()
                                                   Next
                                               End Sub)
         For i As Integer = 0 To Sheets.Length - 1
@@ -134,5 +133,23 @@ Public Class SheetTests
         OnUi(Sub() Messages = Answering(Sub() Assert.False(Validate.ValidateExcelData(Folder))))
         Assert.DoesNotContain("TaxPaid Sheet", Messages.Single())
         Assert.Contains("in Form CST TurnOver Sheet does not Match with Main Form.", Messages.Single())
+    End Sub
+    <Fact>
+    Public Sub TheOpenGridTakesANarrowerSheet()
+        Checked("bad", Sub(Window, Book)
+                           Window.Show()
+                           Click(Window, "lnkAnxA_LinkClicked")
+                           Click(Window, "lnkMainform_LinkClicked")
+                           Click(Window, "LinkLabel2_LinkClicked")
+                           Application.DoEvents()
+                           Dim Grid As DataGridView = Global.ReturnFormCST.My.MyProject.Forms.GridData.DataGridView1
+                           Grid.CurrentCell = Grid.Rows(0).Cells(24)
+                           Application.DoEvents()
+                           Click(Window, "LinkLabel4_LinkClicked")
+                           Application.DoEvents()
+                           Assert.Equal(3, Grid.ColumnCount)
+                           Assert.Equal(Color.Red, Grid.Rows(12).Cells(1).Style.BackColor)
+                           Global.ReturnFormCST.My.MyProject.Forms.GridData.Close()
+                       End Sub)
     End Sub
 End Class
