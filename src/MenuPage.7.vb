@@ -534,7 +534,7 @@ FootMsg:
             If ds.Tables.Contains("Error") Then
                 MessageBox.Show(ds.Tables("Error").Rows(0).Item(0).ToString)
             Else
-                Report = txtRptReceiptNo.Text
+                Report = ReceiptNo
 
                 If ds.Tables.Contains("Data") Then
                     If ds.Tables(0).Rows.Count > 0 Then

@@ -148,4 +148,23 @@ Friend Module Helpers
         Window.TabControl1.SelectedTab = Page
         Application.DoEvents()
     End Sub
+
+    ''' <summary>
+    ''' Runs Action and answers the file or folder dialog it opens with OK, typing FileName into a
+    ''' file dialog first.
+    ''' </summary>
+    Friend Sub Confirming(ByVal Action As Action, Optional ByVal FileName As String = Nothing)
+        Using Answer As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Open) Open.GetType().Name = "DialogForm").ToList()
+                                            Answer.Stop()
+                                            Dim Name As ComboBox = Dialog.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDown)
+                                            If Name IsNot Nothing Then Name.Text = FileName
+                                            Dialog.Controls.OfType(Of Button)().First(Function(Pressed) Pressed.Text = "OK" OrElse Pressed.Text = "Open").PerformClick()
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Action()
+        End Using
+    End Sub
 End Module

@@ -34,12 +34,12 @@ Public Class ReportTests
 
                      Window.txtFCRC_FcPwd.Text = "wrong"
                      Assert.Equal({"Invalid FC User ID or Password."}, Answering(Sub() Click(Window, "lnkFCRC_PrintRC_LinkClicked_1")))
-                     Assert.False(File.Exists(Path.Combine(Desktop, "TemporaryReceipt_.pdf")))
+                     Assert.False(File.Exists(Path.Combine(Desktop, "TemporaryReceipt_" & Issued & ".pdf")))
                      Window.txtFCRC_FcPwd.Text = "fc123"
                      Assert.Equal({"Report Has been saved on your Desktop.!!"}, Answering(Sub() Click(Window, "lnkFCRC_PrintRC_LinkClicked_1")))
-                     Dim Receipt As String = PageText(Path.Combine(Desktop, "TemporaryReceipt_.pdf"))
+                     Dim Receipt As String = PageText(Path.Combine(Desktop, "TemporaryReceipt_" & Issued & ".pdf"))
                      Assert.Contains("(Form CST - Temporary Receipt)", Receipt)
-                     Assert.Contains("(" & Issued & ")", Receipt)
+                     Assert.Contains("(Receipt Number : " & Issued & ")", Receipt)
                      Assert.Contains("(ABCDE1234F)", Receipt)
 
                      ' Upload on the receipt, then the link leads to "Print Reports".

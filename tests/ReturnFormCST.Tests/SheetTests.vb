@@ -152,4 +152,21 @@ Public Class SheetTests
                            Global.ReturnFormCST.My.MyProject.Forms.GridData.Close()
                        End Sub)
     End Sub
+    <Fact>
+    Public Sub TheDialogsPickTheWorkbookAndTheXmlFolder()
+        Dim Book As String = Workbook()
+        OnUi(Sub()
+                 Using Window As New MenuPage()
+                     Confirming(Sub() Click(Window, "LinkLabel1_LinkClicked"), Book)
+                     Assert.Equal(Book, Window.TextBox1.Text)
+                     Assert.Equal(Path.GetDirectoryName(Book), Validate.DIRName)
+                     Window.OpenFolder.SelectedPath = Path.GetDirectoryName(Book)
+                     Confirming(Sub() Click(Window, "btnBrowse_Click"))
+                     Assert.Equal(Path.GetDirectoryName(Book), Window.txtXml.Text)
+                     Window.FolderBrowserDialog1.SelectedPath = Path.GetTempPath().TrimEnd("/"c)
+                     Confirming(Sub() Click(Window, "Button3_Click"))
+                     Assert.Equal(Path.GetTempPath().TrimEnd("/"c), Window.txtXMLFold.Text)
+                 End Using
+             End Sub)
+    End Sub
 End Class
