@@ -8,8 +8,6 @@ Imports ExcelDataReader
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
-
         Public Property ConnectionString As String
         Private IsOpen As Boolean
 
@@ -38,7 +36,7 @@ Namespace Global.System.Data.OleDb
             IsOpen = True
         End Sub
 
-        Public Sub Close() Implements IDisposable.Dispose
+        Public Sub Close()
             IsOpen = False
         End Sub
 

@@ -143,13 +143,13 @@ Public Class PortalServer
 
     Private Function Dispatch(ByVal Operation As String, ByVal P As Parameters) As Object
         Select Case Operation
-            Case "New_UploadEReturnFile"
+            Case "New_UploadEReturnFile", "ZeroReturnReceiptNo"
                 Dim Sheet As XmlElement = P.Document("xmlDoc")
                 Dim Tin As String = RecordTin(Sheet)
                 Dim Refusal As String = CheckDealer(Tin, P("CheckSum"), P("RandomNo"))
                 If Refusal = "" Then Refusal = CheckSignature(Tin, P)
                 If Refusal <> "" Then Return Refusal
-                Dim Receipt As String = NewReceipt("Dealer", Tin, New Dictionary(Of String, String) From {{"PanNo", P("PanNo")}, {"ToolVersion", P("ToolVersion")}})
+                Dim Receipt As String = NewReceipt(If(Operation = "ZeroReturnReceiptNo", "NilReturn", "Dealer"), Tin, New Dictionary(Of String, String) From {{"PanNo", P("PanNo")}, {"ToolVersion", P("ToolVersion")}})
                 StoreSheet(Receipt, P("ColumnName"), Sheet, P)
                 Return Receipt
 
@@ -175,28 +175,18 @@ Public Class PortalServer
                 Return CscReceipt(P("ReceiptNo"), P("VLEID"), P("ReferenceNo")) IsNot Nothing
 
             Case "ifFCReceiptExist"
-                Dim Info As DataRow = ReceiptInfo(P("ReceiptNo"))
-                If Info Is Nothing OrElse Info("Kind") <> "FC" OrElse Info("FCUserId") <> P("FCUserId") Then Return "Invalid Receipt Number."
+                Dim Info As DataRow = FcReceipt(P)
+                If Info Is Nothing Then Return "Invalid Receipt Number."
                 Return Info("ReceiptNo")
 
             Case "FC_New_UploadRemXmlFile"
                 Dim Sheet As XmlElement = P.Document("xmlDoc")
-                Dim Info As DataRow = ReceiptInfo(P("ReceiptNo"))
-                If Info Is Nothing OrElse Info("Kind") <> "FC" OrElse Info("FCUserId") <> P("FCUserId") Then Return "Invalid Receipt Number."
+                Dim Info As DataRow = FcReceipt(P)
+                If Info Is Nothing Then Return "Invalid Receipt Number."
                 If Info("TinNo") <> RecordTin(Sheet) Then Return "TIN in " & P("ColumnName") & " does not match the receipt."
                 If P("CheckSum") <> "-" AndAlso Not CheckFcUser(P("FCUserId"), P("CheckSum"), P("RandomNo"), True) Then Return "Invalid FC User ID or Password."
                 StoreSheet(P("ReceiptNo"), P("ColumnName"), Sheet, P)
                 Return "Success"
-
-            Case "ZeroReturnReceiptNo"
-                Dim Sheet As XmlElement = P.Document("xmlDoc")
-                Dim Tin As String = RecordTin(Sheet)
-                Dim Refusal As String = CheckDealer(Tin, P("CheckSum"), P("RandomNo"))
-                If Refusal = "" Then Refusal = CheckSignature(Tin, P)
-                If Refusal <> "" Then Return Refusal
-                Dim Receipt As String = NewReceipt("NilReturn", Tin, Nothing)
-                StoreSheet(Receipt, P("ColumnName"), Sheet, P)
-                Return Receipt
 
             Case "RegDigitalSign"
                 Dim Refusal As String = CheckDealer(P("TinNo"), P("CheckSum"), P("RandomNo"))
@@ -219,19 +209,19 @@ Public Class PortalServer
 
             Case "FC_ZeroReturn"
                 If Not CheckFcUser(P("FCUserId"), P("CheckSum"), P("RandomNo"), False) Then Return "Invalid FC User ID or Password."
-                Dim Info As DataRow = ReceiptInfo(P("ReceiptNo"))
-                If Info Is Nothing OrElse Info("Kind") <> "FC" OrElse Info("FCUserId") <> P("FCUserId") Then Return "Invalid Receipt Number."
+                Dim Info As DataRow = FcReceipt(P)
+                If Info Is Nothing Then Return "Invalid Receipt Number."
                 Info("NilReturn") = "Y"
                 Info.Table.WriteXml(Path.Combine(ReceiptFolder(P("ReceiptNo")), "receipt.xml"), XmlWriteMode.WriteSchema)
                 Return "Success"
 
             Case "FC_TemporaryReceiptReport", "FC_AcknowledgementReport"
                 Dim Report As New DataSet
-                Dim Info As DataRow = ReceiptInfo(P("ReceiptNo"))
+                Dim Info As DataRow = FcReceipt(P)
                 Dim Refusal As String = ""
                 If Not CheckFcUser(P("FCUserId"), P("CheckSum"), P("RandomNo"), False) Then
                     Refusal = "Invalid FC User ID or Password."
-                ElseIf Info Is Nothing OrElse Info("Kind") <> "FC" OrElse Info("FCUserId") <> P("FCUserId") Then
+                ElseIf Info Is Nothing Then
                     Refusal = "Invalid Receipt Number."
                 End If
                 If Refusal <> "" Then
@@ -320,6 +310,15 @@ Public Class PortalServer
 
     Private Function CscReceipt(ByVal Receipt As String, ByVal VleId As String, ByVal ReferenceNo As String) As XmlElement
         Return Accounts.DocumentElement.ChildNodes.OfType(Of XmlElement)().FirstOrDefault(Function(E) E.Name = "cscReceipt" AndAlso E.GetAttribute("receipt") = Receipt AndAlso (VleId Is Nothing OrElse (E.GetAttribute("vleId") = VleId AndAlso E.GetAttribute("referenceNo") = ReferenceNo)))
+    End Function
+
+    ''' <summary>
+    ''' The record of a receipt that the facilitation centre user named in P issued; Nothing else.
+    ''' </summary>
+    Private Function FcReceipt(ByVal P As Parameters) As DataRow
+        Dim Info As DataRow = ReceiptInfo(P("ReceiptNo"))
+        If Info Is Nothing OrElse Info("Kind") <> "FC" OrElse Info("FCUserId") <> P("FCUserId") Then Return Nothing
+        Return Info
     End Function
 
     Private Shared Function RecordTin(ByVal Sheet As XmlElement) As String

@@ -23,13 +23,7 @@ Public Class ReportTests
         OnUi(Sub()
                  Using Window As New MenuPage()
                      ShowOn(Window, "F", Window.TabPage6)
-                     Window.txtFCRC_FcUserId.Text = "FC001"
-                     Window.txtFCRC_FcPwd.Text = "fc123"
-                     Window.txtFCRC_Tinno.Text = "09876543210"
-                     Window.txtFCRC_challanamt.Text = "400"
-                     Window.txtFCRC_Panno.Text = "ABCDE1234F"
-                     Window.txtFCRC_ExpectedNoRec.Text = "6"
-                     Answering(Sub() Click(Window, "Button5_Click_1"))
+                     AskFcReceipt(Window, "fc123")
                      Dim Issued As String = Window.lnkFCRC_PrintRC.Name
 
                      Window.txtFCRC_FcPwd.Text = "wrong"

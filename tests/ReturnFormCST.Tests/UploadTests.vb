@@ -38,22 +38,6 @@ Public Class UploadTests
         Return Info.Rows(0)
     End Function
 
-    ''' <summary>
-    ''' Fills the facilitation centre's receipt form for the sample's dealer, monthly for December,
-    ''' clicks Button5 and returns the message boxes it showed.
-    ''' </summary>
-    Private Shared Function AskFcReceipt(ByVal Window As MenuPage, ByVal Password As String, Optional ByVal Pan As String = "ABCDE1234F") As List(Of String)
-        Window.txtFCRC_FcUserId.Text = "FC001"
-        Window.txtFCRC_FcPwd.Text = Password
-        Window.txtFCRC_Tinno.Text = "09876543210"
-        Window.txtFCRC_challanamt.Text = "400"
-        Window.txtFCRC_Panno.Text = Pan
-        Window.FCRC_RBMonth.Checked = True
-        Window.FC_ComboMonth.SelectedItem = "December"
-        If Window.txtFCRC_ExpectedNoRec.Enabled Then Window.txtFCRC_ExpectedNoRec.Text = "6"
-        Return Answering(Sub() Click(Window, "Button5_Click_1"))
-    End Function
-
     <Fact>
     Public Sub Button5IssuesTheFcReceiptAndTheNilReturnsFinalOne()
         PortalStore()
