@@ -47,7 +47,7 @@ Partial Public Class MenuPage
     ''' folder keep their earlier values.
     ''' </summary>
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        OpenFileDialog1.InitialDirectory = Application.ExecutablePath
+        OpenFileDialog1.InitialDirectory = Application.StartupPath
         ' The first filter is the default and matches only a file named exactly FormCST.xls; "All
         ' files" is needed for workbooks saved under another name.
         OpenFileDialog1.Filter = "VAT Excel Files|FormCST.xls|All files|*.*"

@@ -24,9 +24,9 @@ Partial Public Class MenuPage
         fso1 = New Scripting.FileSystemObjectClass
         Dim objMainColName, objMainlen, objMainMsg, objMainTabName As ArrayList
         Dim objMainColor As System.Drawing.Color
-        ' Only a file named FORMCST.XLS or FORMCST.XLXS is accepted, compared in upper case so any
+        ' Only a file named FORMCST.XLS or FORMCST.XLSX is accepted, compared in upper case so any
         ' letter case passes. Anything else stops here, before any output folder is created.
-        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLXS" Then
+        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
             Exit Sub
         End If
@@ -220,7 +220,7 @@ Partial Public Class MenuPage
         fso1 = New Scripting.FileSystemObjectClass
         Dim objMainColName, objMainlen, objMainMsg, objMainTabName As ArrayList
         Dim objMainColor As System.Drawing.Color
-        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLXS" Then
+        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
             Exit Sub
         End If
@@ -301,6 +301,7 @@ Partial Public Class MenuPage
         objMainTabName.Add("district")
         objMainTabName.Add("Date")
 
+        LinkLabel5.Visible = True
         If dt.Rows.Count = 0 Then
             LinkLabel5.Text = "No Data Found.."
             Exit Sub
@@ -328,7 +329,7 @@ Partial Public Class MenuPage
         fso1 = New Scripting.FileSystemObjectClass
         Dim objMainColName, objMainlen, objMainMsg, objMainTabName As ArrayList
         Dim objMainColor As System.Drawing.Color
-        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLXS" Then
+        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
             Exit Sub
         End If
@@ -406,6 +407,7 @@ Partial Public Class MenuPage
         objMainTabName.Add("sale_amount")
         objMainTabName.Add("sale_tax_amount")
 
+        LinkLabel6.Visible = True
         If dt.Rows.Count = 0 Then
             LinkLabel6.Text = "No Data Found.."
             Exit Sub

@@ -460,7 +460,7 @@ Partial Public Class MenuPage
             OBJXMLElement = XMLDOC.DocumentElement
             xmlNode = OBJXMLElement.GetElementsByTagName("Record")
             RandomNo = RandomNumber(100000, 999999)
-            If lblIsValid.Text = "False" Or IsValid = False Then
+            If lblIsValid.Text = "False" Or IsValid = False Or GroupBoxFC.Visible Then
                 RcptNumber = xmlNode(0).ChildNodes(0).InnerText.Trim()
                 CRC = UCase(GetMD5Hash(LCase(GetMD5Hash(IIf((String.IsNullOrEmpty(DealerPWD)), "", DealerPWD) & RcptNumber)) & RandomNo))
 

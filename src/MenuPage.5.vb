@@ -20,7 +20,7 @@ Partial Public Class MenuPage
         fso1 = New Scripting.FileSystemObject
         ' The match is on file name only, ignoring case through UCase, so a workbook under any
         ' other name is rejected before any folder is created.
-        If (UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLXS") Then
+        If (UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX") Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
         Else
 
@@ -168,6 +168,7 @@ Partial Public Class MenuPage
                 sngArr3.Add("TransportDocDate")
                 sngArr3.Add("StatusTax")
 
+                LinkLabel2.Visible = True
                 ' An empty sheet stops here before CheckValues, so no error file or XML is
                 ' produced and lblerr keeps its previous text.
                 If dt.Rows.Count = 0 Then
@@ -212,7 +213,7 @@ Partial Public Class MenuPage
         Dim sngArr3 As ArrayList
         Dim ChoresColor As Color
         fso1 = New Scripting.FileSystemObject
-        If (UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLXS") Then
+        If (UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX") Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
             Exit Sub
         Else
@@ -351,6 +352,7 @@ Partial Public Class MenuPage
                 sngArr3.Add("TransportDocDate")
                 sngArr3.Add("SNo_formE1E2")
                 sngArr3.Add("StatusTax")
+                LinkLabel3.Visible = True
                 ' An empty annexure B sheet only relabels LinkLabel3; lblerr and PB5 are left as
                 ' they were.
                 If dt.Rows.Count = 0 Then

@@ -179,7 +179,7 @@ Partial Public Class MenuPage
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Function GetCertificateItems() As List(Of ListItem)

@@ -10,7 +10,7 @@ Partial Public Class MenuPage
 
         ' The file name is compared after upper-casing, so any letter case of the expected name is
         ' accepted.
-        If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLXS" Then
+        If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
         Else
             ' The error, XML and ZIP folders are created next to the workbook before validation
@@ -115,6 +115,7 @@ Partial Public Class MenuPage
                 ColUploadHeaderList.Add("CommodityCodeOfGoodsSold")
                 ColUploadHeaderList.Add("SNOFormC")
 
+                LinkLabel8.Visible = True
                 ' An empty sheet only changes its own label and stops before CheckValues.
                 If dt.Rows.Count = 0 Then
                     LinkLabel8.Text = "No Data"
@@ -598,7 +599,8 @@ FootMsg:
                 If ds.Tables(0).Rows.Count > 0 Then
                     myReports.FC_PrintAckReceipt(ds, Report, Me.txtRptNFCID.Text)
                     MessageBox.Show("Report Has been saved on your Desktop.!!")
-
+                Else
+                    MessageBox.Show("Records Not Found...!!!")
                 End If
             Else
                 MessageBox.Show("Records Not Found...!!!")

@@ -191,7 +191,7 @@ Module Validate
                     ' Columns with an empty name are still validated but are not written to the
                     ' XML.
                     If (Not (ColumnName(ColumnCnt) = String.Empty)) Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(ColumnCnt) & ">" & DataColValue & "</" & ColumnXmlTag(ColumnCnt) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(ColumnCnt) & ">" & System.Security.SecurityElement.Escape(DataColValue) & "</" & ColumnXmlTag(ColumnCnt) & ">")
                     End If
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
                         If Not ChkErrorDisp Then
@@ -283,6 +283,7 @@ Module Validate
             For DataRowCnt = 0 To DTab.Rows.Count - 1
                 DataColValue = String.Empty
                 ErrRowCnt = 0
+                ChkErrorExists = False
                 ErrorMessage = String.Empty
                 DataColValue = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(1)) = True, "", DTab.Rows(DataRowCnt).Item(1)))
                 If ColumnType(DataRowCnt) = "TIN" Then
@@ -339,13 +340,12 @@ Module Validate
                 ' Here a field is left out of the XML when its configured length is 0, not by its
                 ' name as in CheckValues.
                 If Not (CInt(ColumnLength(DataRowCnt)) = 0) Then
-                    XMLFile.WriteLine("<" & ColumnXmlTag(DataRowCnt) & ">" & DataColValue & "</" & ColumnXmlTag(DataRowCnt) & ">")
+                    XMLFile.WriteLine("<" & ColumnXmlTag(DataRowCnt) & ">" & System.Security.SecurityElement.Escape(DataColValue) & "</" & ColumnXmlTag(DataRowCnt) & ">")
                 End If
                 If Not String.IsNullOrEmpty(ErrorMessage) Then
                     If Not ChkErrorExists Then
-                        ' ChkErrorExists is set once per call, not per row. Only the first failing
-                        ' field gets a line-number heading, and messages of later fields are
-                        ' listed under it.
+                        ' ChkErrorExists is reset for each row, so every failing field gets its
+                        ' own line-number heading.
                         ErrorFile.WriteLine("Errors in Line Number : " & DataRowCnt + 2 & vbCrLf)
                         ChkErrorExists = True
                     End If
@@ -404,6 +404,7 @@ Module Validate
             For DataRowCnt = 0 To DTab.Count - 1
                 DataColValue = String.Empty
                 ErrRowCnt = 0
+                ChkErrorExists = False
                 ErrorMessage = String.Empty
                 DataColValue = Trim(IIf(IsDBNull(DTab(DataRowCnt)) = True, "", DTab(DataRowCnt)))
                 If ColumnType(DataRowCnt) = "TIN" Then
@@ -454,7 +455,7 @@ Module Validate
                     ErrorMessage = ErrorMessage & Validate.FuncType(DataColValue, ColumnLength(DataRowCnt), ColumnName(DataRowCnt))
                 End If
                 If Not (CInt(ColumnLength(DataRowCnt)) = 0) Then
-                    XMLFile.WriteLine("<" & ColumnXmlTag(DataRowCnt) & ">" & DataColValue & "</" & ColumnXmlTag(DataRowCnt) & ">")
+                    XMLFile.WriteLine("<" & ColumnXmlTag(DataRowCnt) & ">" & System.Security.SecurityElement.Escape(DataColValue) & "</" & ColumnXmlTag(DataRowCnt) & ">")
                 End If
                 If Not String.IsNullOrEmpty(ErrorMessage) Then
                     If Not ChkErrorExists Then
@@ -543,10 +544,9 @@ Module Validate
                     ErrColCnt = 0
                     ErrorMessage = String.Empty
                     If DataRowCnt = 0 Then
-                        ' Each global is set only when its own column is reached in row 0. While
-                        ' column 2 is checked, MonthGlobal and QuarterGlobal still hold whatever
-                        ' they held before. Unlike CheckValues, no leading zero is added to the
-                        ' TIN.
+                        ' Each global is set when its own column is reached in row 0, but month
+                        ' and quarter are also read at column 2, before FuncPeriod needs them.
+                        ' Unlike CheckValues, no leading zero is added to the TIN.
                         Select Case ColumnCnt
                             Case 0
                                 TinGlobal = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(ColumnCnt)) = True, "", DTab.Rows(DataRowCnt).Item(ColumnCnt)))
@@ -554,6 +554,8 @@ Module Validate
                                 YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(ColumnCnt)) = True, "", DTab.Rows(DataRowCnt).Item(ColumnCnt)))
                             Case 2
                                 PeriodGlobal = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(ColumnCnt)) = True, "", DTab.Rows(DataRowCnt).Item(ColumnCnt)))
+                                MonthGlobal = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(3)) = True, "", DTab.Rows(DataRowCnt).Item(3)))
+                                QuarterGlobal = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(4)) = True, "", DTab.Rows(DataRowCnt).Item(4)))
                             Case 3
                                 MonthGlobal = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(ColumnCnt)) = True, "", DTab.Rows(DataRowCnt).Item(ColumnCnt)))
                             Case 4
@@ -606,7 +608,7 @@ Module Validate
                     End If
 
                     If (Not (ColumnName(ColumnCnt) = String.Empty)) Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(ColumnCnt) & ">" & DataColValue & "</" & ColumnXmlTag(ColumnCnt) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(ColumnCnt) & ">" & System.Security.SecurityElement.Escape(DataColValue) & "</" & ColumnXmlTag(ColumnCnt) & ">")
                     End If
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
                         If Not ChkErrorDisplay Then
@@ -657,7 +659,8 @@ Module Validate
     End Function
     ''' <summary>
     ''' Returns "" when valid, otherwise one message per failed check, each ending in a line break.
-    ''' Only the field named "Dealer TIN" must equal TinGlobal; other TIN columns skip that test.
+    ''' Only the field named "Dealer TIN" must equal TinGlobal, or equal it once given the leading
+    ''' zero that CheckValues adds to a 10-character TinGlobal; other TIN columns skip that test.
     ''' </summary>
     Public Function FuncTin(ByVal DealerTin As String, ByVal FieldLength As Integer, ByVal FieldName As String) As String
         FuncError = ""
@@ -665,7 +668,7 @@ Module Validate
             FuncError = FuncError & FieldName & " cannot be Blank " & vbCrLf
         Else
             If FieldName = "Dealer TIN" Then
-                If Not (DealerTin = TinGlobal) Then
+                If Not (DealerTin = TinGlobal Or "0" & DealerTin = TinGlobal) Then
                     FuncError = FuncError & " Invalid " & FieldName & vbCrLf
                 End If
             End If
@@ -1195,7 +1198,7 @@ Module Validate
         If String.IsNullOrEmpty(DealerTin) Or DealerTin = "" Then
             FuncError = FuncError & FieldName & " cannot be Blank " & vbCrLf
         Else
-            If DealerTin = TinGlobal Then
+            If DealerTin = TinGlobal Or "0" & DealerTin = TinGlobal Then
                 FuncError = FuncError & " Invalid " & FieldName & ".Seller/Purchase TIN should be different from Dealer TIN" & vbCrLf
             End If
             If Not (Len(DealerTin) = FieldLength) Then

@@ -184,7 +184,7 @@ Public Class PortalServer
                 Dim Info As DataRow = FcReceipt(P)
                 If Info Is Nothing Then Return "Invalid Receipt Number."
                 If Info("TinNo") <> RecordTin(Sheet) Then Return "TIN in " & P("ColumnName") & " does not match the receipt."
-                If P("CheckSum") <> "-" AndAlso Not CheckFcUser(P("FCUserId"), P("CheckSum"), P("RandomNo"), True) Then Return "Invalid FC User ID or Password."
+                If Not CheckFcUser(P("FCUserId"), P("CheckSum"), P("RandomNo"), True) Then Return "Invalid FC User ID or Password."
                 StoreSheet(P("ReceiptNo"), P("ColumnName"), Sheet, P)
                 Return "Success"
 

@@ -64,15 +64,15 @@ Friend Module Helpers
     End Function
 
     ''' <summary>
-    ''' Copies a workbook ("good" is the sample in stubs/, "bad" and "empty" are under data/) into a
+    ''' Copies a workbook ("good" is the sample in stubs/, the others are under data/) into a
     ''' folder of its own and returns the copy's path.
     ''' </summary>
     Friend Function Workbook(Optional ByVal Kind As String = "good") As String
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "formcst-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
-        Dim Source As String = If(Kind = "good", Path.Combine(RepoRoot, "stubs", "FormCST.xls"), Path.Combine(RepoRoot, "tests", "ReturnFormCST.Tests", "data", Kind, "FormCST.xls"))
-        File.Copy(Source, Path.Combine(Folder, "FormCST.xls"))
-        Return Path.Combine(Folder, "FormCST.xls")
+        Dim Source As String = If(Kind = "good", Path.Combine(RepoRoot, "stubs", "FormCST.xls"), Directory.GetFiles(Path.Combine(RepoRoot, "tests", "ReturnFormCST.Tests", "data", Kind)).Single())
+        File.Copy(Source, Path.Combine(Folder, Path.GetFileName(Source)))
+        Return Path.Combine(Folder, Path.GetFileName(Source))
     End Function
 
     ''' <summary>

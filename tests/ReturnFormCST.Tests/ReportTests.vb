@@ -41,11 +41,12 @@ Public Class ReportTests
                      Application.DoEvents()
                      Window.txtXMLFold.Text = CheckedSample(Window)
                      Window.txtFCUP_UserId.Text = "FC001"
-                     Window.txtFCUP_Pwd.Text = "wrong"
+                     Window.txtFCUP_Pwd.Text = "fc123"
                      Window.txtURcpt.Text = Issued
                      Answering(Sub() Click(Window, "Button4_Click"))
                      Click(Window, "lnkFCUP_PrintReport_LinkClicked_1")
                      Assert.Same(Window.TabPage7, Window.TabControl1.SelectedTab)
+                     Window.txtRptNFCpwd.Text = "wrong"
                      Assert.Equal({"Invalid FC User ID or Password."}, Answering(Sub() Click(Window, "btnRptAck_Click_1")))
                      Window.txtRptNFCpwd.Text = "fc123"
                      Assert.Equal({"Report Has been saved on your Desktop.!!"}, Answering(Sub() Click(Window, "btnRptAck_Click_1")))

@@ -58,6 +58,7 @@ Public Class SheetTests
             (2, "Quantity Must be Numeric.", 0, 16),
             (3, "Sales value of goods cannot be Negative", 1, 10)}
         Dim Folder As String = Checked("bad", Sub(Window, Book)
+                                                  ShowOn(Window, "D", Window.TabPage1)
                                                   For i As Integer = 0 To Sheets.Length - 1
                                                       Click(Window, Sheets(i).Link & "_LinkClicked")
                                                       Assert.Equal("Remove Errors", Status(Window, Sheets(i).Status).Text)
@@ -67,6 +68,9 @@ Public Class SheetTests
                                                       Dim Grid As DataGridView = Global.ReturnFormCST.My.MyProject.Forms.GridData.DataGridView1
                                                       Assert.Equal(Color.Red, Grid.Rows(Expected(i).Row).Cells(Expected(i).Column).Style.BackColor)
                                                       Assert.Equal(1, Grid.Rows.Cast(Of DataGridViewRow)().Sum(Function(Row) Row.Cells.Cast(Of DataGridViewCell)().Count(Function(Cell) Cell.Style.BackColor = Color.Red)))
+                                                      ' Checked again, the sheet's link is shown again to reopen the grid.
+                                                      Click(Window, Sheets(i).Link & "_LinkClicked")
+                                                      Assert.True(Status(Window, Sheets(i).Status).Visible And Status(Window, Sheets(i).Status).Enabled, Sheets(i).Status)
                                                   Next
                                               End Sub)
         For i As Integer = 0 To Sheets.Length - 1
@@ -75,6 +79,22 @@ Public Class SheetTests
             Assert.Contains("Errors in Line Number : " & Expected(i).Line, Errors)
             Assert.Contains(Expected(i).Message, Errors)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' The sample saved as FormCST.xlsx, and a copy whose TIN cells hold the dealer's TIN without
+    ''' its leading zero.
+    ''' </summary>
+    <Theory>
+    <InlineData("xlsx")>
+    <InlineData("tin10")>
+    Public Sub OtherFormsOfTheSampleAreGoodToo(ByVal Kind As String)
+        Checked(Kind, Sub(Window, Book)
+                          For Each Sheet In Sheets
+                              Assert.Empty(Answering(Sub() Click(Window, Sheet.Link & "_LinkClicked")))
+                              Assert.Equal("Success", Status(Window, Sheet.Status).Text)
+                          Next
+                      End Sub)
     End Sub
 
     <Fact>

@@ -87,6 +87,16 @@ Public Class UploadTests
                      Assert.Equal("12", Filed.SelectSingleNode("//month1").InnerText)
                      Assert.Equal(Window.ddlFinYr.Text, Filed.SelectSingleNode("//assessment_year").InnerText)
                  End Using
+
+                 ' A failed call is told to the user.
+                 Using Window As New MenuPage()
+                     ShowOn(Window, "D", Window.TabPage4)
+                     Window.txtTIN.Text = "09876543210"
+                     Window.txtZeroPwd.Text = "dealer123"
+                     Dim Client As Object = GetType(MenuPage).GetField("FileUploadRef", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window)
+                     Client.Url = "http://127.0.0.1:9/UploadXmlFile.asmx"
+                     Assert.Single(Answering(Sub() Click(Window, "Button2_Click")))
+                 End Using
              End Sub)
     End Sub
 
@@ -141,6 +151,10 @@ Public Class UploadTests
                      Click(Window, "Button4_Click")
                      Assert.Equal("Invalid Receipt Number,FC User ID or FC Password.", Window.txtmsg1.Text)
                      Window.txtURcpt.Text = Issued
+                     Window.txtFCUP_Pwd.Text = "wrong"
+                     Answering(Sub() Click(Window, "Button4_Click"))
+                     Assert.Contains(">> Form CST Main Form : Invalid FC User ID or Password.", Window.txtmsg1.Text)
+                     Window.txtFCUP_Pwd.Text = "fc123"
                      Assert.Equal({"Your Receipt Number Is : " & Issued & vbNewLine & "Note this receipt number for future references."}, Answering(Sub() Click(Window, "Button4_Click")))
                      Assert.True(Window.lnkFCUP_PrintReport.Visible)
                      Assert.Contains(">> Form-CST Annexure-B : Success", Window.txtmsg1.Text)
