@@ -79,15 +79,12 @@ Module Validate
         Dim DataRowCnt As Integer
         Dim ColumnCnt As Integer
         Dim DataColValue As String
-        Dim ErrColCnt As Integer
         Dim ChkErrorDisp As Boolean
-        Dim Varget As String
         ' With no rows, no file is created and the function returns False, the Boolean default.
         If DTab.Rows.Count > 0 Then
-            Varget = XMLRootTag
             ' XMLRootTag must be one of these six tags; it picks the XML and error log file names.
             ' Existing files of the same name are overwritten.
-            Select Case Varget
+            Select Case XMLRootTag
                 Case "CSTreturn_main"
                     ErrorFilePath = DirectoryName & "\FormCSTErrors\FormCSTMainForm.txt"
                     XmlFilePath = DirectoryName & "\XML\FormCSTMainForm.xml"
@@ -126,7 +123,6 @@ Module Validate
                 XMLFile.WriteLine("<Record>")
                 For ColumnCnt = 0 To ColumnType.Count - 1
                     DataColValue = String.Empty
-                    ErrColCnt = 0
                     ErrorMessage = String.Empty
                     ' Row 0 sets the globals on every column pass, before that column's validator
                     ' runs. This means FuncPeriod at column 2 already sees month and quarter from
@@ -261,8 +257,6 @@ Module Validate
         Dim ChkErrorExists As Boolean
         Dim DataColValue As String
         Dim DataRowCnt As Integer
-        Dim ErrRowCnt As Integer
-        Dim VarGet As String
         If DTab.Rows.Count > 0 Then
             ChkErrorExists = False
             ErrorFilePath = DirectoryName & "\FormCSTErrors\FormCSTMainForm.txt"
@@ -282,7 +276,6 @@ Module Validate
             QuarterGlobal = Trim(IIf(IsDBNull(DTab.Rows(4).Item(1)) = True, "", DTab.Rows(4).Item(1)))
             For DataRowCnt = 0 To DTab.Rows.Count - 1
                 DataColValue = String.Empty
-                ErrRowCnt = 0
                 ChkErrorExists = False
                 ErrorMessage = String.Empty
                 DataColValue = Trim(IIf(IsDBNull(DTab.Rows(DataRowCnt).Item(1)) = True, "", DTab.Rows(DataRowCnt).Item(1)))
@@ -351,8 +344,7 @@ Module Validate
                     End If
                     ErrorFile.WriteLine("   " & ErrorMessage)
                     ChkError = True
-                    VarGet = XMLRootTag
-                    Select Case VarGet
+                    Select Case XMLRootTag
                         Case "CSTreturn_main"
                             RowErrMainFrm.Add(DataRowCnt)
                             ' Column 1 is recorded for every field because the main form holds all
@@ -387,8 +379,6 @@ Module Validate
         Dim ChkErrorExists As Boolean
         Dim DataColValue As String
         Dim DataRowCnt As Integer
-        Dim ErrRowCnt As Integer
-        Dim VarGet As String
         If DTab.Count > 0 Then
             ChkErrorExists = False
             ErrorFilePath = DirectoryName & "\FormCSTErrors\FormCSTMainForm.txt"
@@ -403,7 +393,6 @@ Module Validate
             ' period entry.
             For DataRowCnt = 0 To DTab.Count - 1
                 DataColValue = String.Empty
-                ErrRowCnt = 0
                 ChkErrorExists = False
                 ErrorMessage = String.Empty
                 DataColValue = Trim(IIf(IsDBNull(DTab(DataRowCnt)) = True, "", DTab(DataRowCnt)))
@@ -464,8 +453,7 @@ Module Validate
                     End If
                     ErrorFile.WriteLine("   " & ErrorMessage)
                     ChkError = True
-                    VarGet = XMLRootTag
-                    Select Case VarGet
+                    Select Case XMLRootTag
                         Case "CSTreturn_main"
                             RowErrMainFrm.Add(DataRowCnt)
                             ColErrMainFrm.Add(1)
@@ -497,12 +485,9 @@ Module Validate
         Dim DataRowCnt As Integer
         Dim ColumnCnt As Integer
         Dim DataColValue As String
-        Dim ErrColCnt As Integer
         Dim ChkErrorDisplay As Boolean
-        Dim VarGet As String
         If DTab.Rows.Count > 0 Then
-            VarGet = XMLRootTag
-            Select Case VarGet
+            Select Case XMLRootTag
                 Case "CSTreturn_main"
                     ErrorFilePath = DirectoryName & "\FormCSTErrors\FormCSTMainForm.txt"
                     XmlFilePath = DirectoryName & "\XML\FormCSTMainForm.xml"
@@ -541,7 +526,6 @@ Module Validate
                 XMLFile.WriteLine("<Record>")
                 For ColumnCnt = 0 To ColumnType.Count - 1
                     DataColValue = String.Empty
-                    ErrColCnt = 0
                     ErrorMessage = String.Empty
                     If DataRowCnt = 0 Then
                         ' Each global is set when its own column is reached in row 0, but month
@@ -1023,8 +1007,6 @@ Module Validate
     ''' </summary>
     Public Function ChkValidExcelFile(ByVal file As String, ByVal Sheet As String, ByVal ColumnIndex As Integer) As Boolean
 
-        Dim Connection As String
-        Connection = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1;"";Persist Security Info=False"
         Dim objOleDBConnection As OleDb.OleDbConnection
         Dim objOleDBCommand As OleDb.OleDbCommand
         Dim objOleDBDataAdapter As OleDb.OleDbDataAdapter
@@ -1111,8 +1093,8 @@ Module Validate
         Dim dtTurnOver As New DataTable
         Dim dtTaxPaid As New DataTable
         Dim di As New IO.DirectoryInfo(Trim(XMLPath))
-        Dim diar1 As IO.FileInfo() = di.GetFiles("*.xml")
-        Dim drow As IO.FileInfo
+        Dim aryFi As IO.FileInfo() = di.GetFiles("*.xml")
+        Dim fi As IO.FileInfo
         Dim Success As Boolean = True
         Dim Tin As String = String.Empty
         Dim FYear As String = String.Empty
@@ -1121,31 +1103,31 @@ Module Validate
         Dim Qtr As String = String.Empty
 
 
-        For Each drow In diar1
+        For Each fi In aryFi
             ' File names are matched without regard to case. Both annexures load into dtTurnOver,
             ' so only the one listed later in the directory is checked.
-            If UCase(drow.Name) = UCase("FormCSTMainForm.XML") Then
+            If UCase(fi.Name) = UCase("FormCSTMainForm.XML") Then
                 dsTable = New DataSet
                 dsTable.Clear()
                 dsTable.Dispose()
                 ReadXmlFile(dsTable, XMLPath & "\FormCSTMainForm.xml")
                 dtMainCert = dsTable.Tables(0).Copy
             End If
-            If UCase(drow.Name) = UCase("FORMCSTTAXPAID.XML") Then
+            If UCase(fi.Name) = UCase("FORMCSTTAXPAID.XML") Then
                 dsTable = New DataSet
                 dsTable.Clear()
                 dsTable.Dispose()
                 ReadXmlFile(dsTable, XMLPath & "\FormCSTTaxPaid.xml")
                 dtTaxPaid = dsTable.Tables(0).Copy
             End If
-            If UCase(drow.Name) = UCase("FormCST_AnnexureA.XML") Then
+            If UCase(fi.Name) = UCase("FormCST_AnnexureA.XML") Then
                 dsTable = New DataSet
                 dsTable.Clear()
                 dsTable.Dispose()
                 ReadXmlFile(dsTable, XMLPath & "\FormCST_AnnexureA.xml")
                 dtTurnOver = dsTable.Tables(0).Copy
             End If
-            If UCase(drow.Name) = UCase("FormCST_AnnexureB.XML") Then
+            If UCase(fi.Name) = UCase("FormCST_AnnexureB.XML") Then
                 dsTable = New DataSet
                 dsTable.Clear()
                 dsTable.Dispose()
