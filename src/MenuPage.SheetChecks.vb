@@ -13,7 +13,6 @@ Imports iTextSharp.text.html
 Imports Ionic.Zip
 Imports System.Net
 Imports System.Security.Cryptography.X509Certificates
-Imports ReturnFormCST.net.xmlns.ets
 Imports System.Drawing
 
 
@@ -22,8 +21,7 @@ Partial Public Class MenuPage
 
     Private Sub lnkMainform_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkMainform.LinkClicked
         fso1 = New Scripting.FileSystemObjectClass
-        Dim objMainColName, objMainlen, objMainMsg, objMainTabName As ArrayList
-        Dim objMainColor As System.Drawing.Color
+        Dim objMainColType, objMainlen, objMainMsg, objMainTabName As ArrayList
         ' Only a file named FORMCST.XLS or FORMCST.XLSX is accepted, compared in upper case so any
         ' letter case passes. Anything else stops here, before any output folder is created.
         If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
@@ -63,39 +61,39 @@ Partial Public Class MenuPage
         ' column. For example, entry 0 is type "TIN", length "11", message "Dealer TIN" and name
         ' "tin". Keep all four the same length (29 here) and in the same order. Adding or dropping
         ' an entry in one list shifts every later column in the others.
-        objMainColName = New ArrayList
+        objMainColType = New ArrayList
         objMainlen = New ArrayList
         objMainMsg = New ArrayList
         objMainTabName = New ArrayList
-        objMainColName.Add("TIN")
-        objMainColName.Add("AYear")
-        objMainColName.Add("TPeriod")
-        objMainColName.Add("Month")
-        objMainColName.Add("Quarter")
-        objMainColName.Add("Char")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
+        objMainColType.Add("TIN")
+        objMainColType.Add("AYear")
+        objMainColType.Add("TPeriod")
+        objMainColType.Add("Month")
+        objMainColType.Add("Quarter")
+        objMainColType.Add("Char")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
         ' Lengths are stored as strings, not numbers. Each one pairs with the type at the same
         ' position, so "15" applies to each "Number" column.
         objMainlen.Add("11")
@@ -194,7 +192,7 @@ Partial Public Class MenuPage
         End If
         ' "CSTreturn_main" is also the key passed to GridData.LoadDatagrid in
         ' LinkLabel4_LinkClicked. Both places must use the same string.
-        If ChkMainForm(dt, objMainColName, objMainlen, objMainMsg, objMainTabName, "CSTreturn_main", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) = False Then
+        If ChkMainForm(dt, objMainColType, objMainlen, objMainMsg, objMainTabName, "CSTreturn_main", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) = False Then
             lblerr.Text = "Error Found.Please refer to error file at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() + "\FormCSTErrors"
             lblerr.ForeColor = System.Drawing.Color.Red
             lblerr.Visible = True
@@ -218,8 +216,7 @@ Partial Public Class MenuPage
     End Sub
     Private Sub lnkVatNonVat_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkVatNonVat.LinkClicked
         fso1 = New Scripting.FileSystemObjectClass
-        Dim objMainColName, objMainlen, objMainMsg, objMainTabName As ArrayList
-        Dim objMainColor As System.Drawing.Color
+        Dim objMainColType, objMainlen, objMainMsg, objMainTabName As ArrayList
         If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
             Exit Sub
@@ -246,23 +243,23 @@ Partial Public Class MenuPage
         dt.Dispose()
         SQL = "SELECT * FROM [FormCSTTaxPaid$]"
         dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "FormCSTTaxPaid")
-        objMainColName = New ArrayList
+        objMainColType = New ArrayList
         objMainlen = New ArrayList
         objMainMsg = New ArrayList
         objMainTabName = New ArrayList
         ' Eleven columns. The last entry has type "Date", length "10", message "Date" and name
         ' "Date". All four lists must stay in step as in the main form.
-        objMainColName.Add("TIN")
-        objMainColName.Add("AYear")
-        objMainColName.Add("TPeriod")
-        objMainColName.Add("Month")
-        objMainColName.Add("Quarter")
-        objMainColName.Add("Char")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Char")
-        objMainColName.Add("Char")
-        objMainColName.Add("Date")
+        objMainColType.Add("TIN")
+        objMainColType.Add("AYear")
+        objMainColType.Add("TPeriod")
+        objMainColType.Add("Month")
+        objMainColType.Add("Quarter")
+        objMainColType.Add("Char")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Char")
+        objMainColType.Add("Char")
+        objMainColType.Add("Date")
 
         objMainlen.Add("11")
         objMainlen.Add("9")
@@ -307,7 +304,7 @@ Partial Public Class MenuPage
             Exit Sub
         End If
         ' "Form_CST_tax_paid" must match the key used in LinkLabel5_LinkClicked.
-        If CheckValues(dt, objMainColName, objMainlen, objMainMsg, objMainTabName, "Form_CST_tax_paid", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) = False Then
+        If CheckValues(dt, objMainColType, objMainlen, objMainMsg, objMainTabName, "Form_CST_tax_paid", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) = False Then
             lblerr.Text = "Error Found.Please refer to error file at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() + "\FormCSTErrors"
             lblerr.ForeColor = System.Drawing.Color.Red
             lblerr.Visible = True
@@ -327,8 +324,7 @@ Partial Public Class MenuPage
     End Sub
     Private Sub lnkTaxDtlS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkTaxDtlS.LinkClicked
         fso1 = New Scripting.FileSystemObjectClass
-        Dim objMainColName, objMainlen, objMainMsg, objMainTabName As ArrayList
-        Dim objMainColor As System.Drawing.Color
+        Dim objMainColType, objMainlen, objMainMsg, objMainTabName As ArrayList
         If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX" Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
             Exit Sub
@@ -353,22 +349,22 @@ Partial Public Class MenuPage
         dt.Dispose()
         SQL = "SELECT * FROM [FormCSTTurnOver$]"
         dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "FormCSTTurnOver")
-        objMainColName = New ArrayList
+        objMainColType = New ArrayList
         objMainlen = New ArrayList
         objMainMsg = New ArrayList
         objMainTabName = New ArrayList
         ' Ten columns. Position 6 uses the "CommCode" type with length "8" for the commodity code,
         ' and all four lists must stay in step.
-        objMainColName.Add("TIN")
-        objMainColName.Add("AYear")
-        objMainColName.Add("TPeriod")
-        objMainColName.Add("Month")
-        objMainColName.Add("Quarter")
-        objMainColName.Add("Char")
-        objMainColName.Add("CommCode")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
-        objMainColName.Add("Number")
+        objMainColType.Add("TIN")
+        objMainColType.Add("AYear")
+        objMainColType.Add("TPeriod")
+        objMainColType.Add("Month")
+        objMainColType.Add("Quarter")
+        objMainColType.Add("Char")
+        objMainColType.Add("CommCode")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
+        objMainColType.Add("Number")
 
         objMainlen.Add("11")
         objMainlen.Add("9")
@@ -413,7 +409,7 @@ Partial Public Class MenuPage
             Exit Sub
         End If
         ' "CSTReturn_turnover_taxable" must match the key used in LinkLabel6_LinkClicked.
-        If CheckValues(dt, objMainColName, objMainlen, objMainMsg, objMainTabName, "CSTReturn_turnover_taxable", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) = False Then
+        If CheckValues(dt, objMainColType, objMainlen, objMainMsg, objMainTabName, "CSTReturn_turnover_taxable", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) = False Then
             lblerr.Text = "Error Found.Please refer to error file at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() + "\FormCSTErrors"
             lblerr.ForeColor = System.Drawing.Color.Red
             lblerr.Visible = True
