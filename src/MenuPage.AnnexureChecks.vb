@@ -11,12 +11,11 @@ Partial Public Class MenuPage
 
 
     Private Sub lnkAnxA_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnxA.LinkClicked
-        Dim sngArr4 As ArrayList
-        Dim sngArr1 As ArrayList
-        Dim sngArr2 As ArrayList
-        Dim sngArr3 As ArrayList
+        Dim ColList As ArrayList
+        Dim MaxLengthList As ArrayList
+        Dim ColHeaderList As ArrayList
+        Dim ColUploadHeaderList As ArrayList
 
-        Dim ChoresColor As Color
         fso1 = New Scripting.FileSystemObject
         ' The match is on file name only, ignoring case through UCase, so a workbook under any
         ' other name is rejected before any folder is created.
@@ -52,121 +51,121 @@ Partial Public Class MenuPage
                 ' DB Excel provider addresses a whole sheet.
                 SQL = "SELECT * FROM [FormCST_AnexureA$]"
                 dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "FormCST_AnexureA")
-                sngArr4 = New ArrayList
-                sngArr1 = New ArrayList
-                sngArr2 = New ArrayList
-                sngArr3 = New ArrayList
+                ColList = New ArrayList
+                MaxLengthList = New ArrayList
+                ColHeaderList = New ArrayList
+                ColUploadHeaderList = New ArrayList
                 ' The four lists are parallel by position: entry i of each one describes column i
-                ' of the sheet. These entries are the type codes; sngArr1 holds a number per
-                ' column, sngArr2 the caption, and sngArr3 the field name.
-                sngArr4.Add("TIN")
-                sngArr4.Add("AYear")
-                sngArr4.Add("TPeriod")
-                sngArr4.Add("Month")
-                sngArr4.Add("Quarter")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Number")
-                sngArr4.Add("Char")
-                sngArr4.Add("Number")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
+                ' of the sheet. These entries are the type codes; MaxLengthList holds a number
+                ' per column, ColHeaderList the caption, and ColUploadHeaderList the field name.
+                ColList.Add("TIN")
+                ColList.Add("AYear")
+                ColList.Add("TPeriod")
+                ColList.Add("Month")
+                ColList.Add("Quarter")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Number")
+                ColList.Add("Char")
+                ColList.Add("Number")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
 
                 ' These per-column values are matched to columns by index, so their order must
-                ' follow sngArr4. For example, index 0 pairs "TIN" with "11" and index 16 pairs
+                ' follow ColList. For example, index 0 pairs "TIN" with "11" and index 16 pairs
                 ' "Number" with "15".
-                sngArr1.Add("11")
-                sngArr1.Add("9")
-                sngArr1.Add("1")
-                sngArr1.Add("2")
-                sngArr1.Add("1")
-                sngArr1.Add("50")
-                sngArr1.Add("11")
-                sngArr1.Add("100")
-                sngArr1.Add("20")
-                sngArr1.Add("100")
-                sngArr1.Add("20")
-                sngArr1.Add("100")
-                sngArr1.Add("20")
-                sngArr1.Add("20")
-                sngArr1.Add("10")
-                sngArr1.Add("1000")
-                sngArr1.Add("15")
-                sngArr1.Add("20")
-                sngArr1.Add("15")
-                sngArr1.Add("20")
-                sngArr1.Add("10")
-                sngArr1.Add("20")
-                sngArr1.Add("20")
-                sngArr1.Add("10")
-                sngArr1.Add("20")
+                MaxLengthList.Add("11")
+                MaxLengthList.Add("9")
+                MaxLengthList.Add("1")
+                MaxLengthList.Add("2")
+                MaxLengthList.Add("1")
+                MaxLengthList.Add("50")
+                MaxLengthList.Add("11")
+                MaxLengthList.Add("100")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("100")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("100")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("10")
+                MaxLengthList.Add("1000")
+                MaxLengthList.Add("15")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("15")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("10")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("10")
+                MaxLengthList.Add("20")
 
 
-                sngArr2.Add("Dealer TIN")
-                sngArr2.Add("Assessment Year")
-                sngArr2.Add("Tax Period")
-                sngArr2.Add("Month")
-                sngArr2.Add("Quarter")
-                sngArr2.Add("Name Of Purchasing Dealer")
-                sngArr2.Add("Tin")
-                sngArr2.Add("Address")
-                sngArr2.Add("State")
-                sngArr2.Add("Place from which movement of goods commenced")
-                sngArr2.Add("State from which movement of goods commenced")
-                sngArr2.Add("Place to which the goods have been consigned")
-                sngArr2.Add("State to which the goods have been consigned")
-                sngArr2.Add("Invoice No.")
-                sngArr2.Add("Invoice Date")
-                sngArr2.Add("Commodity Name")
-                sngArr2.Add("Quantity")
-                sngArr2.Add("Unit")
-                sngArr2.Add("Value of goods")
-                sngArr2.Add("Serial No.form-c received from purchasing dealer")
-                sngArr2.Add("Date of form-c received from purchasing dealer")
-                sngArr2.Add("Name of state of issue of Form-C")
-                sngArr2.Add("Transportation Document No.")
-                sngArr2.Add("Transportation Document Date")
-                sngArr2.Add("Status of tax liability(write code*)")
+                ColHeaderList.Add("Dealer TIN")
+                ColHeaderList.Add("Assessment Year")
+                ColHeaderList.Add("Tax Period")
+                ColHeaderList.Add("Month")
+                ColHeaderList.Add("Quarter")
+                ColHeaderList.Add("Name Of Purchasing Dealer")
+                ColHeaderList.Add("Tin")
+                ColHeaderList.Add("Address")
+                ColHeaderList.Add("State")
+                ColHeaderList.Add("Place from which movement of goods commenced")
+                ColHeaderList.Add("State from which movement of goods commenced")
+                ColHeaderList.Add("Place to which the goods have been consigned")
+                ColHeaderList.Add("State to which the goods have been consigned")
+                ColHeaderList.Add("Invoice No.")
+                ColHeaderList.Add("Invoice Date")
+                ColHeaderList.Add("Commodity Name")
+                ColHeaderList.Add("Quantity")
+                ColHeaderList.Add("Unit")
+                ColHeaderList.Add("Value of goods")
+                ColHeaderList.Add("Serial No.form-c received from purchasing dealer")
+                ColHeaderList.Add("Date of form-c received from purchasing dealer")
+                ColHeaderList.Add("Name of state of issue of Form-C")
+                ColHeaderList.Add("Transportation Document No.")
+                ColHeaderList.Add("Transportation Document Date")
+                ColHeaderList.Add("Status of tax liability(write code*)")
 
 
-                sngArr3.Add("DealerTin")
-                sngArr3.Add("AssYear")
-                sngArr3.Add("TaxPeriod")
-                sngArr3.Add("Month")
-                sngArr3.Add("Quarter")
-                sngArr3.Add("PName")
-                sngArr3.Add("PTin")
-                sngArr3.Add("PAddress")
-                sngArr3.Add("PState")
-                sngArr3.Add("PlaceGoodCmd")
-                sngArr3.Add("StateGoodsCmd")
-                sngArr3.Add("PlaceGoodConsig")
-                sngArr3.Add("StateGoodConsig")
-                sngArr3.Add("InvoiceNo")
-                sngArr3.Add("InvoiceDate")
-                sngArr3.Add("CommodityName")
-                sngArr3.Add("Quantity")
-                sngArr3.Add("Unit")
-                sngArr3.Add("ValueGoods")
-                sngArr3.Add("FormCNo")
-                sngArr3.Add("FormCDate")
-                sngArr3.Add("FormCState")
-                sngArr3.Add("TransportDocNo")
-                sngArr3.Add("TransportDocDate")
-                sngArr3.Add("StatusTax")
+                ColUploadHeaderList.Add("DealerTin")
+                ColUploadHeaderList.Add("AssYear")
+                ColUploadHeaderList.Add("TaxPeriod")
+                ColUploadHeaderList.Add("Month")
+                ColUploadHeaderList.Add("Quarter")
+                ColUploadHeaderList.Add("PName")
+                ColUploadHeaderList.Add("PTin")
+                ColUploadHeaderList.Add("PAddress")
+                ColUploadHeaderList.Add("PState")
+                ColUploadHeaderList.Add("PlaceGoodCmd")
+                ColUploadHeaderList.Add("StateGoodsCmd")
+                ColUploadHeaderList.Add("PlaceGoodConsig")
+                ColUploadHeaderList.Add("StateGoodConsig")
+                ColUploadHeaderList.Add("InvoiceNo")
+                ColUploadHeaderList.Add("InvoiceDate")
+                ColUploadHeaderList.Add("CommodityName")
+                ColUploadHeaderList.Add("Quantity")
+                ColUploadHeaderList.Add("Unit")
+                ColUploadHeaderList.Add("ValueGoods")
+                ColUploadHeaderList.Add("FormCNo")
+                ColUploadHeaderList.Add("FormCDate")
+                ColUploadHeaderList.Add("FormCState")
+                ColUploadHeaderList.Add("TransportDocNo")
+                ColUploadHeaderList.Add("TransportDocDate")
+                ColUploadHeaderList.Add("StatusTax")
 
                 LinkLabel2.Visible = True
                 ' An empty sheet stops here before CheckValues, so no error file or XML is
@@ -178,10 +177,9 @@ Partial Public Class MenuPage
                 ' CheckValues returns False when any row fails. The messages point to
                 ' FormCSTErrors in that case and to XML otherwise, both under the workbook's
                 ' folder.
-                If Not ReturnFormCST.Validate.CheckValues(dt, sngArr4, sngArr1, sngArr2, sngArr3, "CSTReturn_AnnxA", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
+                If Not ReturnFormCST.Validate.CheckValues(dt, ColList, MaxLengthList, ColHeaderList, ColUploadHeaderList, "CSTReturn_AnnxA", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
                     lblerr.Text = "Error Found.Please refer to error file at " & Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\FormCSTErrors"
-                    ChoresColor = Color.Red
-                    lblerr.ForeColor = ChoresColor
+                    lblerr.ForeColor = Color.Red
                     lblerr.Visible = True
                     ' Re-enabling the link lets the user open the error grid. On success it is
                     ' disabled, so that grid cannot be opened.
@@ -193,8 +191,7 @@ Partial Public Class MenuPage
                     PB4.Image = PB4.ErrorImage
                 Else
                     lblerr.Text = "XML Files created at " & Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\XML"
-                    ChoresColor = Color.Green
-                    lblerr.ForeColor = ChoresColor
+                    lblerr.ForeColor = Color.Green
                     lblerr.Visible = True
                     LinkLabel2.Enabled = False
                     LinkLabel2.Text = "Success"
@@ -207,11 +204,10 @@ Partial Public Class MenuPage
     End Sub
 
     Private Sub lnkAnxB_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnxB.LinkClicked
-        Dim sngArr4 As ArrayList
-        Dim sngArr1 As ArrayList
-        Dim sngArr2 As ArrayList
-        Dim sngArr3 As ArrayList
-        Dim ChoresColor As Color
+        Dim ColList As ArrayList
+        Dim MaxLengthList As ArrayList
+        Dim ColHeaderList As ArrayList
+        Dim ColUploadHeaderList As ArrayList
         fso1 = New Scripting.FileSystemObject
         If (UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "FORMCST.XLSX") Then
             MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
@@ -239,119 +235,119 @@ Partial Public Class MenuPage
                 dt.Dispose()
                 SQL = "SELECT * FROM [FormCST_AnexureB$]"
                 dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "FormCST_AnexureB")
-                sngArr4 = New ArrayList
-                sngArr1 = New ArrayList
-                sngArr2 = New ArrayList
-                sngArr3 = New ArrayList
-                ' These are parallel to sngArr1, sngArr2 and sngArr3 by position. The extra "Char"
-                ' entry at index 24 lines up with SNo_formE1E2, so inserting a column anywhere
-                ' else shifts every later pairing.
-                sngArr4.Add("TIN")
-                sngArr4.Add("AYear")
-                sngArr4.Add("TPeriod")
-                sngArr4.Add("Month")
-                sngArr4.Add("Quarter")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Number")
-                sngArr4.Add("Char")
-                sngArr4.Add("Number")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
-                sngArr4.Add("Char")
+                ColList = New ArrayList
+                MaxLengthList = New ArrayList
+                ColHeaderList = New ArrayList
+                ColUploadHeaderList = New ArrayList
+                ' These are parallel to MaxLengthList, ColHeaderList and ColUploadHeaderList by
+                ' position. The extra "Char" entry at index 24 lines up with SNo_formE1E2, so
+                ' inserting a column anywhere else shifts every later pairing.
+                ColList.Add("TIN")
+                ColList.Add("AYear")
+                ColList.Add("TPeriod")
+                ColList.Add("Month")
+                ColList.Add("Quarter")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Number")
+                ColList.Add("Char")
+                ColList.Add("Number")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
+                ColList.Add("Char")
 
-                sngArr1.Add("11")
-                sngArr1.Add("9")
-                sngArr1.Add("1")
-                sngArr1.Add("2")
-                sngArr1.Add("1")
-                sngArr1.Add("50")
-                sngArr1.Add("11")
-                sngArr1.Add("100")
-                sngArr1.Add("20")
-                sngArr1.Add("100")
-                sngArr1.Add("20")
-                sngArr1.Add("100")
-                sngArr1.Add("20")
-                sngArr1.Add("20")
-                sngArr1.Add("10")
-                sngArr1.Add("1000")
-                sngArr1.Add("15")
-                sngArr1.Add("20")
-                sngArr1.Add("15")
-                sngArr1.Add("20")
-                sngArr1.Add("10")
-                sngArr1.Add("20")
-                sngArr1.Add("20")
-                sngArr1.Add("10")
-                sngArr1.Add("20")
-                sngArr1.Add("20")
+                MaxLengthList.Add("11")
+                MaxLengthList.Add("9")
+                MaxLengthList.Add("1")
+                MaxLengthList.Add("2")
+                MaxLengthList.Add("1")
+                MaxLengthList.Add("50")
+                MaxLengthList.Add("11")
+                MaxLengthList.Add("100")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("100")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("100")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("10")
+                MaxLengthList.Add("1000")
+                MaxLengthList.Add("15")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("15")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("10")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("10")
+                MaxLengthList.Add("20")
+                MaxLengthList.Add("20")
 
-                sngArr2.Add("Dealer TIN")
-                sngArr2.Add("Assessment Year")
-                sngArr2.Add("Tax Period")
-                sngArr2.Add("Month")
-                sngArr2.Add("Quarter")
-                sngArr2.Add("Name Of Purchasing Dealer")
-                sngArr2.Add("Tin")
-                sngArr2.Add("Address")
-                sngArr2.Add("State")
-                sngArr2.Add("Place from which movement of goods commenced")
-                sngArr2.Add("State from which movement of goods commenced")
-                sngArr2.Add("Place to which the goods have been consigned")
-                sngArr2.Add("State to which the goods have been consigned")
-                sngArr2.Add("Invoice No.")
-                sngArr2.Add("Invoice Date")
-                sngArr2.Add("Commodity Name")
-                sngArr2.Add("Quantity")
-                sngArr2.Add("Unit")
-                sngArr2.Add("Value of goods")
-                sngArr2.Add("Serial No.form-c received from purchasing dealer")
-                sngArr2.Add("Date of form-c received from purchasing dealer")
-                sngArr2.Add("Name of state of issue of Form-C")
-                sngArr2.Add("Transportation Document No.")
-                sngArr2.Add("Transportation Document Date")
-                sngArr2.Add("Sl.No. of form E-1/E-2 recieved")
-                sngArr2.Add("Status of tax liability")
-                sngArr3.Add("DealerTin")
-                sngArr3.Add("AssYear")
-                sngArr3.Add("TaxPeriod")
-                sngArr3.Add("Month")
-                sngArr3.Add("Quarter")
-                sngArr3.Add("PName")
-                sngArr3.Add("PTin")
-                sngArr3.Add("PAddress")
-                sngArr3.Add("PState")
-                sngArr3.Add("PlaceGoodCmd")
-                sngArr3.Add("StateGoodsCmd")
-                sngArr3.Add("PlaceGoodConsig")
-                sngArr3.Add("StateGoodConsig")
-                sngArr3.Add("InvoiceNo")
-                sngArr3.Add("InvoiceDate")
-                sngArr3.Add("CommodityName")
-                sngArr3.Add("Quantity")
-                sngArr3.Add("Unit")
-                sngArr3.Add("ValueGoods")
-                sngArr3.Add("FormCNo")
-                sngArr3.Add("FormCDate")
-                sngArr3.Add("FormCState")
-                sngArr3.Add("TransportDocNo")
-                sngArr3.Add("TransportDocDate")
-                sngArr3.Add("SNo_formE1E2")
-                sngArr3.Add("StatusTax")
+                ColHeaderList.Add("Dealer TIN")
+                ColHeaderList.Add("Assessment Year")
+                ColHeaderList.Add("Tax Period")
+                ColHeaderList.Add("Month")
+                ColHeaderList.Add("Quarter")
+                ColHeaderList.Add("Name Of Purchasing Dealer")
+                ColHeaderList.Add("Tin")
+                ColHeaderList.Add("Address")
+                ColHeaderList.Add("State")
+                ColHeaderList.Add("Place from which movement of goods commenced")
+                ColHeaderList.Add("State from which movement of goods commenced")
+                ColHeaderList.Add("Place to which the goods have been consigned")
+                ColHeaderList.Add("State to which the goods have been consigned")
+                ColHeaderList.Add("Invoice No.")
+                ColHeaderList.Add("Invoice Date")
+                ColHeaderList.Add("Commodity Name")
+                ColHeaderList.Add("Quantity")
+                ColHeaderList.Add("Unit")
+                ColHeaderList.Add("Value of goods")
+                ColHeaderList.Add("Serial No.form-c received from purchasing dealer")
+                ColHeaderList.Add("Date of form-c received from purchasing dealer")
+                ColHeaderList.Add("Name of state of issue of Form-C")
+                ColHeaderList.Add("Transportation Document No.")
+                ColHeaderList.Add("Transportation Document Date")
+                ColHeaderList.Add("Sl.No. of form E-1/E-2 recieved")
+                ColHeaderList.Add("Status of tax liability")
+                ColUploadHeaderList.Add("DealerTin")
+                ColUploadHeaderList.Add("AssYear")
+                ColUploadHeaderList.Add("TaxPeriod")
+                ColUploadHeaderList.Add("Month")
+                ColUploadHeaderList.Add("Quarter")
+                ColUploadHeaderList.Add("PName")
+                ColUploadHeaderList.Add("PTin")
+                ColUploadHeaderList.Add("PAddress")
+                ColUploadHeaderList.Add("PState")
+                ColUploadHeaderList.Add("PlaceGoodCmd")
+                ColUploadHeaderList.Add("StateGoodsCmd")
+                ColUploadHeaderList.Add("PlaceGoodConsig")
+                ColUploadHeaderList.Add("StateGoodConsig")
+                ColUploadHeaderList.Add("InvoiceNo")
+                ColUploadHeaderList.Add("InvoiceDate")
+                ColUploadHeaderList.Add("CommodityName")
+                ColUploadHeaderList.Add("Quantity")
+                ColUploadHeaderList.Add("Unit")
+                ColUploadHeaderList.Add("ValueGoods")
+                ColUploadHeaderList.Add("FormCNo")
+                ColUploadHeaderList.Add("FormCDate")
+                ColUploadHeaderList.Add("FormCState")
+                ColUploadHeaderList.Add("TransportDocNo")
+                ColUploadHeaderList.Add("TransportDocDate")
+                ColUploadHeaderList.Add("SNo_formE1E2")
+                ColUploadHeaderList.Add("StatusTax")
                 LinkLabel3.Visible = True
                 ' An empty annexure B sheet only relabels LinkLabel3; lblerr and PB5 are left as
                 ' they were.
@@ -362,11 +358,10 @@ Partial Public Class MenuPage
 
                 ' The result is reported through LinkLabel3 and PB5, so annexure A's status on
                 ' LinkLabel2 and PB4 is left untouched.
-                If Not ReturnFormCST.Validate.CheckValues(dt, sngArr4, sngArr1, sngArr2, sngArr3, "CSTReturn_AnnxB", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
+                If Not ReturnFormCST.Validate.CheckValues(dt, ColList, MaxLengthList, ColHeaderList, ColUploadHeaderList, "CSTReturn_AnnxB", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
 
                     lblerr.Text = "Error Found.Please refer to error file at " & Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\FormCSTErrors"
-                    ChoresColor = Color.Red
-                    lblerr.ForeColor = ChoresColor
+                    lblerr.ForeColor = Color.Red
                     lblerr.Visible = True
                     LinkLabel3.Enabled = True
                     LinkLabel3.Text = "Remove Errors"
@@ -374,8 +369,7 @@ Partial Public Class MenuPage
                     PB5.Image = PB5.ErrorImage
                 Else
                     lblerr.Text = "XML Files created at " & Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\XML"
-                    ChoresColor = Color.Green
-                    lblerr.ForeColor = ChoresColor
+                    lblerr.ForeColor = Color.Green
                     lblerr.Visible = True
                     LinkLabel3.Enabled = False
                     LinkLabel3.Text = "Success"
