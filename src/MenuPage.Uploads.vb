@@ -23,7 +23,6 @@ Partial Public Class MenuPage
             Exit Sub
         End If
 
-        'Code added for D.Signature
         Dim DSFlag As Boolean
         Dim Algo As String
         Dim Issuer As String
@@ -37,23 +36,11 @@ Partial Public Class MenuPage
         If CheckBox1.Checked = True Then
             DSFlag = True
             If CMBNew_DigiSign.SelectedIndex <> 0 Then
-                Dim newList As Object = New List(Of ListItem)
-
-                Dim clsid_Cert = New Guid("9171C115-7DD9-46BA-B1E5-0ED50AFFC1B8")
-                Dim ObjCert As New CAPICOM.Certificate
-
-                Dim clsid_Store = New Guid("91D221C4-0CD4-461C-A728-01D509321556")
                 Dim ObjStore As New CAPICOM.Store
-
-                Dim CertList As Object = New List(Of ListItem)()
-
-                'add the default item to the list
-                newList.Add(New ListItem(0, "Select"))
 
                 ObjStore.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
                 For Each oCert As CAPICOM.Certificate In ObjStore.Certificates
-                    ObjCert = oCert
                     CertName = oCert.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
                     ' Case Sensitive Match
@@ -253,7 +240,6 @@ Partial Public Class MenuPage
         '''''For Facilitation Center we need only Receipt Number''''
         'Local Variable Declaration
         Dim RandomNo As String
-        Dim RcptNo As String
 
         If (Len(Trim(txtXMLFold.Text)) = 0) Then
             MsgBox("Please Select XML Folder")
@@ -269,7 +255,6 @@ Partial Public Class MenuPage
             MsgBox("You are NOT connected to Internet")
             Exit Sub
         End If
-        'Code added for D.Signature
         Dim DSFlag As Boolean
         Dim Algo As String
         Dim Issuer As String
@@ -283,24 +268,11 @@ Partial Public Class MenuPage
         If (CheckBox2.Checked = True) Then
             DSFlag = True
             If CmbPendingDigiSign.SelectedIndex <> 0 Then
-
-                Dim newList As Object = New List(Of ListItem)
-
-                Dim clsid_Cert = New Guid("9171C115-7DD9-46BA-B1E5-0ED50AFFC1B8")
-                Dim ObjCert As New CAPICOM.Certificate
-
-                Dim clsid_Store = New Guid("91D221C4-0CD4-461C-A728-01D509321556")
                 Dim ObjStore As New CAPICOM.Store
-
-                Dim CertList As Object = New List(Of ListItem)()
-
-                'add the default item to the list
-                newList.Add(New ListItem(0, "Select"))
 
                 ObjStore.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
                 For Each oCert As CAPICOM.Certificate In ObjStore.Certificates
-                    ObjCert = oCert
                     CertName = oCert.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
                     ' Case Sensitive Match
@@ -328,16 +300,13 @@ Partial Public Class MenuPage
 
         RandomNo = RandomNumber(100000, 999999)
 
-        'UploadType Changed
         Dim RcptNumber As String
-        Dim UploadTypeResult As Boolean
 
 
         Dim di As New IO.DirectoryInfo(Trim(txtXMLFold.Text))
         Dim aryFi As IO.FileInfo() = di.GetFiles("*.xml")
 
 
-        RcptNumber = String.Empty
         RcptNumber = txtURcpt.Text
 
         Dim fi As IO.FileInfo
@@ -381,64 +350,57 @@ Partial Public Class MenuPage
 
         For Each fi In aryFi
             'If File Name is FormCSTMainForm.xml
-            UploadTypeResult = False
             If UCase(fi.Name) = "FORMCSTMAINFORM.XML" Then
-                RcptNo = String.Empty
-                Dim obj_XMLeTaxQualifDOC As New Xml.XmlDocument
+                Dim XMLDoc As New Xml.XmlDocument
 
                 'Load The XML Document
-                obj_XMLeTaxQualifDOC.Load(fi.FullName)
-                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(obj_XMLeTaxQualifDOC, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCSTMain", "Form CST Main Form", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
+                XMLDoc.Load(fi.FullName)
+                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(XMLDoc, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCSTMain", "Form CST Main Form", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
 
             End If
             'If File Name is FormCSTTaxPaid.xml
             If UCase(fi.Name) = "FORMCSTTAXPAID.XML" Then
-                RcptNo = String.Empty
-                Dim obj_XMLeTaxQualifDOC As New Xml.XmlDocument
+                Dim XMLDoc As New Xml.XmlDocument
 
                 'Load The XML Document
-                obj_XMLeTaxQualifDOC.Load(fi.FullName)
-                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(obj_XMLeTaxQualifDOC, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCSTTaxPaid", "Form-CST Tax Paid", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
+                XMLDoc.Load(fi.FullName)
+                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(XMLDoc, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCSTTaxPaid", "Form-CST Tax Paid", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
 
             End If
             'If File Name is FormCSTTurnOver.xml
             If UCase(fi.Name) = "FORMCSTTURNOVER.XML" Then
-                RcptNo = String.Empty
-                Dim obj_XMLeTaxQualifDOC As New Xml.XmlDocument
+                Dim XMLDoc As New Xml.XmlDocument
 
                 'Load The XML Document
-                obj_XMLeTaxQualifDOC.Load(fi.FullName)
-                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(obj_XMLeTaxQualifDOC, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCSTTurnOver_Taxable", "Form-CST Turn Over", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
+                XMLDoc.Load(fi.FullName)
+                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(XMLDoc, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCSTTurnOver_Taxable", "Form-CST Turn Over", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
 
             End If
             'If File Name is FormCST_AnnexureA.xml
             If UCase(fi.Name) = "FORMCST_ANNEXUREA.XML" Then
-                RcptNo = String.Empty
-                Dim obj_XMLeTaxQualifDOC As New Xml.XmlDocument
+                Dim XMLDoc As New Xml.XmlDocument
 
                 'Load The XML Document
-                obj_XMLeTaxQualifDOC.Load(fi.FullName)
-                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(obj_XMLeTaxQualifDOC, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCST_AnexureA", "Form-CST Annexure-A", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
+                XMLDoc.Load(fi.FullName)
+                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(XMLDoc, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCST_AnexureA", "Form-CST Annexure-A", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
 
             End If
             'If File Name is FormCST_AnnexureB.xml
             If UCase(fi.Name) = "FORMCST_ANNEXUREB.XML" Then
-                RcptNo = String.Empty
-                Dim obj_XMLeTaxQualifDOC As New Xml.XmlDocument
+                Dim XMLDoc As New Xml.XmlDocument
 
                 'Load The XML Document
-                obj_XMLeTaxQualifDOC.Load(fi.FullName)
-                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(obj_XMLeTaxQualifDOC, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCST_AnexureB", "Form-CST Annexure-B", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
+                XMLDoc.Load(fi.FullName)
+                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(XMLDoc, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCST_AnexureB", "Form-CST Annexure-B", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
 
             End If
             'If File Name is FormCST_ListOfInterstateSales.xml
             If UCase(fi.Name) = "FORMCST_LISTOFINTERSTATESALES.XML" Then
-                RcptNo = String.Empty
-                Dim obj_XMLeTaxQualifDOC As New Xml.XmlDocument
+                Dim XMLDoc As New Xml.XmlDocument
 
                 'Load The XML Document
-                obj_XMLeTaxQualifDOC.Load(fi.FullName)
-                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(obj_XMLeTaxQualifDOC, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCST_ListofInterstateSales", "Form-CST List of InterstateSales", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
+                XMLDoc.Load(fi.FullName)
+                txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(XMLDoc, Trim(RcptNumber), Trim(txtUPwd.Text), "LOADFORMCSTXMLFILE", "FormCST_ListofInterstateSales", "Form-CST List of InterstateSales", ToolVersion, DSFlag, ThumbPrint, DisplayName, SerialNumber)
 
             End If
 
@@ -481,7 +443,7 @@ Partial Public Class MenuPage
             End If
 
         Catch ex As Exception
-            Result = ex.Message.ToString
+            Result = ex.Message
         End Try
 
         Return Result
