@@ -7,32 +7,25 @@ Partial Public Class MenuPage
         Try
 
             Dim sbr As New System.Text.StringBuilder
-            Dim _reciptNobyWeb As String
-            Dim Indxml As XmlDocument
-            Dim slctZero As String
-            Dim ReceiptNum As String
+            Dim ReceiptNo As String
+            Dim XMLDoc As XmlDocument
+            Dim PasswordResult As String
+            Dim RandomNo As String
             Dim IsDgSign As Boolean
-            Dim Empfname As Object, EmpCode As String
-            Dim sno As Object
+            Dim DisplayName As String
+            Dim SerialNumber As Object
             Dim Subjectname As String
             Dim Thumbprint As Object
-            Dim certHash As Object
 
             Dim month As String
             Dim quarter As String
             Dim tax_period As String
-            Indxml = New XmlDocument
-            ReceiptNum = String.Empty
-            slctZero = String.Empty
+            XMLDoc = New XmlDocument
             Subjectname = String.Empty
-            EmpCode = String.Empty
+            DisplayName = String.Empty
             Thumbprint = String.Empty
-            Empfname = String.Empty
-            sno = String.Empty
-            certHash = String.Empty
-            Dim ii As Boolean
-            ii = GotInternet()
-            If ii = False Then
+            SerialNumber = String.Empty
+            If GotInternet() = False Then
                 MsgBox("You are NOT connected to Internet")
                 Exit Sub
             End If
@@ -103,23 +96,16 @@ Partial Public Class MenuPage
             If (Chk_ZeroR_DigiSign.Checked = True) Then
                 IsDgSign = True
                 If (ddlZeroR_Digisign.SelectedIndex <> 0) Then
-                    Dim drop As Object = New List(Of ListItem)
-                    Dim cert As New CAPICOM.Certificate
                     Dim store As New CAPICOM.Store
-                    Dim slctitem As Object = New List(Of ListItem)
-                    drop.Add(New ListItem(0, "Select"))
                     store.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
                     For Each objcert As CAPICOM.Certificate In store.Certificates
-                        cert = objcert
                         Subjectname = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                         If (Trim(ddlZeroR_Digisign.SelectedItem.text) = Trim(Subjectname)) And (Trim(ddlZeroR_Digisign.SelectedItem.value) = objcert.SerialNumber & "," & objcert.Thumbprint.ToString()) Then
                             Dim validFrom As DateTime = CDate(objcert.ValidFromDate.ToString())
                             Dim validTo As DateTime = CDate(objcert.ValidToDate.ToString())
                             Thumbprint = objcert.Thumbprint.ToString()
-                            sno = objcert.SerialNumber
-                            Empfname = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
-                            certHash = objcert.PublicKey.Algorithm.FriendlyName
-                            EmpCode = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                            SerialNumber = objcert.SerialNumber
+                            DisplayName = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
                         End If
                     Next
@@ -131,8 +117,8 @@ Partial Public Class MenuPage
             Else
                 IsDgSign = False
             End If
-            ReceiptNum = Me.RandomNumber(100000, 999999)
-            slctZero = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtZeroPwd.Text & Trim(Me.txtTIN.Text))) & ReceiptNum))
+            RandomNo = Me.RandomNumber(100000, 999999)
+            PasswordResult = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtZeroPwd.Text & Trim(Me.txtTIN.Text))) & RandomNo))
             sbr.Append("<?xml version='1.0'?>")
             sbr.Append("<CSTreturn_main>")
             sbr.Append("<Record>")
@@ -167,15 +153,14 @@ Partial Public Class MenuPage
             sbr.Append("<tax_payable>0.00</tax_payable>")
             sbr.Append("</Record>")
             sbr.Append("</CSTreturn_main>")
-            Indxml.LoadXml(sbr.ToString())
-            _reciptNobyWeb = String.Empty
-            _reciptNobyWeb = FileUploadRef.ZeroReturnReceiptNo(Indxml, slctZero, ReceiptNum, "FormCSTReturnMain", IsDgSign, Thumbprint, EmpCode, sno)
+            XMLDoc.LoadXml(sbr.ToString())
+            ReceiptNo = FileUploadRef.ZeroReturnReceiptNo(XMLDoc, PasswordResult, RandomNo, "FormCSTReturnMain", IsDgSign, Thumbprint, DisplayName, SerialNumber)
 
-            If (IsNumeric(_reciptNobyWeb)) And (Len(_reciptNobyWeb) = 14) Then
-                txt_msgzr.Text = "Your return has been uploaded successfully with Receipt Number :" + _reciptNobyWeb
+            If (IsNumeric(ReceiptNo)) And (Len(ReceiptNo) = 14) Then
+                txt_msgzr.Text = "Your return has been uploaded successfully with Receipt Number :" + ReceiptNo
 
             Else
-                txt_msgzr.Text = _reciptNobyWeb
+                txt_msgzr.Text = ReceiptNo
 
             End If
         Catch ex As Exception
@@ -185,19 +170,13 @@ Partial Public Class MenuPage
     Public Function GetCertificateItems() As List(Of ListItem)
 
         Dim drop As Object = New List(Of ListItem)
-        Dim cert As New CAPICOM.Certificate
         Dim store As New CAPICOM.Store
-        Dim slctitem As Object = New List(Of ListItem)
         Dim SubjectName As String
         Dim ThumbPrint As String
         Dim serialNumber As String
         drop.Add(New ListItem(0, "Select"))
         store.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
         For Each objcert As CAPICOM.Certificate In store.Certificates
-            SubjectName = String.Empty
-            ThumbPrint = String.Empty
-            serialNumber = String.Empty
-            cert = objcert
             SubjectName = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
             ThumbPrint = objcert.Thumbprint.ToString()
             serialNumber = objcert.SerialNumber
@@ -211,25 +190,17 @@ Partial Public Class MenuPage
 #Region "REGISTER DIGITAL CERTIFICATE"
     Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
         If ComboBox4.SelectedIndex <> 0 Then
-            Dim drop As Object = New List(Of ListItem)
-            Dim cert As New CAPICOM.Certificate
             Dim store As New CAPICOM.Store
-            Dim slcTItem As Object = New List(Of ListItem)
             Dim Subjectname As String
             Dim thumbPrint As String
-            Dim serialNumbder As String
-            drop.Add(New ListItem(0, "Select"))
+            Dim serialNumber As String
             store.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
             For Each objcert As CAPICOM.Certificate In store.Certificates
-                Subjectname = String.Empty
-                thumbPrint = String.Empty
-                serialNumbder = String.Empty
-                cert = objcert
                 Subjectname = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                 thumbPrint = objcert.Thumbprint.ToString()
-                serialNumbder = objcert.SerialNumber
-                If (Trim(ComboBox4.SelectedItem.text) = Trim(Subjectname)) And (Trim(ComboBox4.SelectedItem.value) = serialNumbder + "," + thumbPrint) Then
-                    Label39.Text = Subjectname.ToString()
+                serialNumber = objcert.SerialNumber
+                If (Trim(ComboBox4.SelectedItem.text) = Trim(Subjectname)) And (Trim(ComboBox4.SelectedItem.value) = serialNumber + "," + thumbPrint) Then
+                    Label39.Text = Subjectname
                     Label42.Text = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
                     Label44.Text = objcert.ValidFromDate.ToString()
                     Label48.Text = objcert.ValidToDate.ToString()
@@ -242,7 +213,7 @@ Partial Public Class MenuPage
 
     Private Sub btn_registerdc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_registerdc.Click
         Dim Subjectname As String = String.Empty
-        Dim ReceiptNum As String
+        Dim RandomNo As String
         Dim encrText As String
         Dim Validuptodate As DateTime
         Dim certIssDnsnam As String
@@ -255,34 +226,27 @@ Partial Public Class MenuPage
             MsgBox("Please Select Digital Certificate")
             Exit Sub
         End If
-        Dim ii As Boolean
-        ii = GotInternet()
-        If ii = False Then
+        If GotInternet() = False Then
             MsgBox("You are NOT connected to Internet")
             Exit Sub
         End If
-        ReceiptNum = Me.RandomNumber(100000, 999999)
-        encrText = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtDCPwd.Text & Me.txt_tindr.Text)) & ReceiptNum))
+        RandomNo = Me.RandomNumber(100000, 999999)
+        encrText = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtDCPwd.Text & Me.txt_tindr.Text)) & RandomNo))
         If (ComboBox4.SelectedIndex <> 0) Then
-            Dim drop As Object = New List(Of ListItem)
-            Dim certifct As New CAPICOM.Certificate
             Dim store As New CAPICOM.Store
-            Dim slcTItem As Object = New List(Of ListItem)
-            drop.Add(New ListItem(0, "Select"))
             store.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
             For Each objcert As CAPICOM.Certificate In store.Certificates
-                certifct = objcert
                 Subjectname = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
                 If (Trim(ComboBox4.SelectedItem.text) = Trim(Subjectname)) And (Trim(ComboBox4.SelectedItem.value) = objcert.SerialNumber & "," & objcert.Thumbprint.ToString()) Then
 
-                    Label39.Text = Subjectname.ToString()
+                    Label39.Text = Subjectname
                     Label42.Text = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
                     Label44.Text = objcert.ValidFromDate.ToString()
                     Label48.Text = objcert.ValidToDate.ToString()
                     Label49.Text = objcert.Thumbprint.ToString()
-                    Validfrmdate = objcert.ValidFromDate.ToString()
-                    Validuptodate = objcert.ValidToDate.ToString()
+                    Validfrmdate = objcert.ValidFromDate
+                    Validuptodate = objcert.ValidToDate
                     Thumbprint = objcert.Thumbprint.ToString()
                     serialNumber = objcert.SerialNumber
                     certIssDnsnam = objcert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
@@ -301,7 +265,7 @@ Partial Public Class MenuPage
         SVFrmDate = Validfrmdate.Month & "/" & Validfrmdate.Day & "/" & Validfrmdate.Year
         SVUPToDate = Validuptodate.Month & "/" & Validuptodate.Day & "/" & Validuptodate.Year
 
-        Errmsg = FileUploadRef.RegDigitalSign(txt_tindr.Text, encrText, ReceiptNum, Label39.Text, Thumbprint, certIssDnsnam, serialNumber, SVFrmDate, SVUPToDate, "", certHash)
+        Errmsg = FileUploadRef.RegDigitalSign(txt_tindr.Text, encrText, RandomNo, Label39.Text, Thumbprint, certIssDnsnam, serialNumber, SVFrmDate, SVUPToDate, "", certHash)
         MsgBox(Errmsg)
     End Sub
 #End Region
@@ -322,7 +286,7 @@ Partial Public Class MenuPage
         End If
     End Sub
 #End Region
-    ''''''''''''''''''''''yearr month quarter '''''''''''''''''''''''''''''
+    ''''''''''''''''''''''year month quarter '''''''''''''''''''''''''''''
     Private Sub RadioButton_year_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_year.CheckedChanged
         Combo_month.SelectedIndex = 0
         Combo_quarter.SelectedIndex = 0
