@@ -300,12 +300,8 @@ Partial Public Class MenuPage
     End Sub
 
     Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim xmlDoc As New Xml.XmlDocument()
         Dim ChksumEncStr As String = String.Empty
-        Dim SndStr As String
-        Dim ResStr As String = String.Empty
         Dim RandomKey As String = String.Empty
-        Dim ChksumChallanEncStr As String = String.Empty
         Dim Returntype As String
         Dim DigitisedStr As String = String.Empty
         Dim ReceiptStr As String
@@ -413,11 +409,10 @@ Partial Public Class MenuPage
         ' lowercase hex plus RandomKey must keep this order and letter case. Any change alters the
         ' checksum the service receives. The two print handlers build it the same way.
         ChksumEncStr = UCase(GetMD5Hash(LCase(GetMD5Hash(txtFCRC_FcPwd.Text + Trim(txtFCRC_FcUserId.Text))) + RandomKey))
-        ReceiptStr = String.Empty
         ' RandomKey is sent beside ChksumEncStr, so both must be built from the same string. The
         ' date goes as day, month, year. For example, day 5 of month 3 is sent as 05 and 03 in
         ' that order.
-        ReceiptStr = FileUploadRef.FC_GetReceiptNumber(Me.txtFCRC_FcUserId.Text, ChksumEncStr, RandomKey, "LOADFORMCSTXMLFILE", ToolVersion, txtFCRC_Tinno.Text, Returntype, CType(FC_ComboAssYear.SelectedItem, String), Month, Quarter, "1", txtFCRC_challanamt.Text, txtFCRC_Panno.Text, FCRC_DatePicker.Value.Date.ToString("dd/MM/yyyy"), "FORM-CST", txtFCRC_ExpectedNoRec.Text.Trim(), DigitisedStr)
+        ReceiptStr = FileUploadRef.FC_GetReceiptNumber(Me.txtFCRC_FcUserId.Text, ChksumEncStr, RandomKey, "LOADFORMCSTXMLFILE", ToolVersion, txtFCRC_Tinno.Text, Returntype, FC_ComboAssYear.SelectedItem, Month, Quarter, "1", txtFCRC_challanamt.Text, txtFCRC_Panno.Text, FCRC_DatePicker.Value.Date.ToString("dd/MM/yyyy"), "FORM-CST", txtFCRC_ExpectedNoRec.Text.Trim(), DigitisedStr)
         ' Only a 14-character reply is taken as a receipt number. Any other reply is shown to the
         ' user as the error text.
         If Len(ReceiptStr) = 14 Then
@@ -516,7 +511,6 @@ FootMsg:
         Dim RandomKey As String
         Dim UserId As String
         Dim ReceiptNo As String
-        Dim Report As Object
 
 
         If Not (GotInternet) Then
@@ -535,13 +529,11 @@ FootMsg:
             If ds.Tables.Contains("Error") Then
                 MessageBox.Show(ds.Tables("Error").Rows(0).Item(0).ToString)
             Else
-                Report = ReceiptNo
-
                 If ds.Tables.Contains("Data") Then
                     If ds.Tables(0).Rows.Count > 0 Then
 
 
-                        myReports.FCRC_PrintTemporaryReceipt(ds, Report)
+                        myReports.FCRC_PrintTemporaryReceipt(ds, ReceiptNo)
                         MessageBox.Show("Report Has been saved on your Desktop.!!")
 
                     Else
@@ -575,8 +567,6 @@ FootMsg:
         Dim ChksumEncStr As String
         Dim RandomKey As String
         Dim UserId As String
-        Dim ReceiptNo As String
-        Dim Report As Object
 
         If Not (GotInternet) Then
             MsgBox("You are NOT connected to Internet")
@@ -594,10 +584,9 @@ FootMsg:
         If ds.Tables.Contains("Error") Then
             MessageBox.Show(ds.Tables("Error").Rows(0).Item(0).ToString)
         Else
-            Report = txtRptReceiptNo.Text
             If ds.Tables.Contains("Data") Then
                 If ds.Tables(0).Rows.Count > 0 Then
-                    myReports.FC_PrintAckReceipt(ds, Report, Me.txtRptNFCID.Text)
+                    myReports.FC_PrintAckReceipt(ds, txtRptReceiptNo.Text, Me.txtRptNFCID.Text)
                     MessageBox.Show("Report Has been saved on your Desktop.!!")
                 Else
                     MessageBox.Show("Records Not Found...!!!")
